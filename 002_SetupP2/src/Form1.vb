@@ -229,23 +229,22 @@ Public Class Form1
                 If Not System.IO.Directory.Exists(strPathDataTemplates) Then MkDir(strPathDataTemplates)
                 'Files kopieren
                 For ix = 0 To strFiles.Length - 1
-                    ' Mid from the last backslash keeps that backslash, so
                     ' "...\OutlookInfodeskDaten\a.pst" yields "\a.pst", which is appended directly
                     ' to the target folder. Only top-level files are copied here; the two
                     ' subfolders follow below.
-                    FileCopy(strFiles(ix), Me.TextBox1.Text & Mid(strFiles(ix), InStrRev(strFiles(ix), "\")))
+                    FileCopy(strFiles(ix), Me.TextBox1.Text & "\" & Path.GetFileName(strFiles(ix)))
                 Next
 
                 strFiles = Directory.GetFiles(Me.strInstallPath & "\OutlookInfodeskDaten\Vorlagen", "*.*")
                 'Files kopieren
                 For ix = 0 To strFiles.Length - 1
-                    FileCopy(strFiles(ix), strPathDataTemplates & Mid(strFiles(ix), InStrRev(strFiles(ix), "\")))
+                    FileCopy(strFiles(ix), strPathDataTemplates & "\" & Path.GetFileName(strFiles(ix)))
                 Next
 
                 strFiles = Directory.GetFiles(Me.strInstallPath & "\OutlookInfodeskDaten\Dokumente", "*.*")
                 'Files kopieren
                 For ix = 0 To strFiles.Length - 1
-                    FileCopy(strFiles(ix), strPathDataDocuments & Mid(strFiles(ix), InStrRev(strFiles(ix), "\")))
+                    FileCopy(strFiles(ix), strPathDataDocuments & "\" & Path.GetFileName(strFiles(ix)))
                 Next
 
             Catch ioe

@@ -63,7 +63,7 @@ Partial Friend Class frm_setup
         End With
 	End Sub
 	
-	Private Sub cmd_stempelVorschau_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub cmd_stempelVorschau_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_stempelVorschau.Click
 		Call StempelErzeugen()
 	End Sub
 	
