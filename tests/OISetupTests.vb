@@ -159,4 +159,28 @@ Public Class OISetupTests
             End Sub, DialogResult.Yes)
         Assert.Equal(saved, File.ReadAllText(iniPath))
     End Sub
+
+    <Fact>
+    Public Sub FolderButtonsPickAnOutlookFolder()
+        Dim store = Ui.TempFolder()
+        Environment.SetEnvironmentVariable("OUTLOOK_STORE", store)
+        Directory.CreateDirectory(Path.Combine(store, "Outlook Infodesk", "Outlook Infodesk Adressen", "Kunden"))
+        Directory.CreateDirectory(Path.Combine(store, "Postfach", "Posteingang"))
+        CreateDefaultIni()
+        Ui.Run(
+            Sub()
+                Dim f = Start()
+                f.cmd_adrOrdner.PerformClick()
+                Dim tree = frm_folderTree.DefInstance
+                Assert.Equal({"Outlook Infodesk", "Postfach"}, tree.tvwRoot.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                tree.tvwRoot.Nodes(0).Expand()
+                Dim addresses = tree.tvwRoot.Nodes(0).Nodes.Cast(Of TreeNode).Single()
+                addresses.Expand()
+                Assert.Equal("Kunden", addresses.Nodes.Cast(Of TreeNode).Single().Text)
+                tree.tvwRoot.SelectedNode = addresses
+                tree.Command2.PerformClick()
+                Assert.Equal("Outlook Infodesk\Outlook Infodesk Adressen", f.txt_AdressOrdner.Text)
+                Assert.True(tree.IsDisposed)
+            End Sub)
+    End Sub
 End Class

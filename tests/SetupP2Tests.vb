@@ -6,6 +6,11 @@ Public Class SetupP2Tests
     Private Const Key As String = "Software\Outlook InfoDesk"
     Private ReadOnly install As String = Ui.TempFolder()
     Private ReadOnly target As String = Path.Combine(Ui.TempFolder(), "Daten")
+    Private ReadOnly store As String = Ui.TempFolder()
+
+    Public Sub New()
+        Environment.SetEnvironmentVariable("OUTLOOK_STORE", store)
+    End Sub
 
     ''' <summary>An install path with its data folder and INI, registered with the given type.</summary>
     Private Sub Register(ByVal type As String)
@@ -40,10 +45,10 @@ Public Class SetupP2Tests
     End Sub
 
     <Fact>
-    Public Sub LaptopCopiesTheDataAndRewritesTheIni()
+    Public Sub LaptopCopiesTheDataRewritesTheIniAndAttachesThePst()
         Register("3")
         Directory.CreateDirectory(target)
-        Ui.Run(Sub() RunSetup(target), DialogResult.Yes, DialogResult.OK, DialogResult.OK)
+        Ui.Run(Sub() RunSetup(target), DialogResult.Yes, DialogResult.OK)
         Assert.True(File.Exists(Path.Combine(target, "Outlook Infodesk.pst")), String.Join(vbLf, Ui.Messages))
         Assert.True(File.Exists(Path.Combine(target, "Vorlagen", "Brief.dot")))
         Assert.True(File.Exists(Path.Combine(target, "Dokumente", "Liesmich.txt")))
@@ -53,15 +58,17 @@ Public Class SetupP2Tests
         Assert.Equal(target & "\Dokumente", ini.GetValue("Speicherort", "Root"))
         Assert.Contains("Data Source=" & target & "\Outlook Infodesk Stammdaten.mdb;", ini.GetValue("Datenbank", "ConnectionString"))
         Assert.Equal("Test", ini.GetValue("Lizenz", "Lizenzname"))
-        Assert.Contains(Ui.Messages, Function(m) m.Contains("Fehler beim veröffentlichen der Outlook Infodesk.pst"))
+        Assert.Equal("Outlook Infodesk Setup: Die Outlook Infodesk Daten wurden erfolgreich installiert!", Ui.Messages.Last())
+        Assert.True(Directory.Exists(Path.Combine(store, "Outlook Infodesk")), "the pst is a store of Outlook now")
     End Sub
 
     <Fact>
     Public Sub ServerWithSharedIniRegistersTheCopiedIni()
         Register("2")
         Directory.CreateDirectory(target)
-        Ui.Run(Sub() RunSetup(target), DialogResult.Yes, DialogResult.Yes, DialogResult.OK, DialogResult.OK)
+        Ui.Run(Sub() RunSetup(target), DialogResult.Yes, DialogResult.Yes, DialogResult.OK)
         Assert.Contains("zentral verwaltet", Ui.Messages(0))
+        Assert.Contains("Hinweis zur Exchange-Server-Installation!", Ui.Messages.Last())
         Dim sharedIni = target & "\Outlook Infodesk.ini"
         Assert.Equal(sharedIni, RegisteredIni())
         Dim ini = New OLXScript.IniFile With {.FilePath = sharedIni}
