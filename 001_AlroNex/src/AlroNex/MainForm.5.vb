@@ -83,7 +83,7 @@ Partial Public Class MainForm
 
     Private Sub InitRadioGroupUPRefreshOptions()
         Me.RadioGroupUPRefreshOptions.Properties.Items.Clear()
-        For Each val In [Enum].GetValues(GetType(Infodesk.Core.Configuration.Config.UserPageOptions.RefreshOptions))
+        For Each val As Object In [Enum].GetValues(GetType(Infodesk.Core.Configuration.Config.UserPageOptions.RefreshOptions))
             ' GetValues yields boxed values, so they are unboxed here. An enum member without a
             ' case below is still added, with an empty caption.
             Dim val2 As Infodesk.Core.Configuration.Config.UserPageOptions.RefreshOptions = val

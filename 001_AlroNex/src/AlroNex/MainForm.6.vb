@@ -2,10 +2,10 @@ Imports DevExpress.Utils
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Base
-Imports Elledex.Core
-Imports Elledex.Core.ElledexImportSettings
-Imports Elledex.Core.Items
-Imports Elledex.Core.Items.MasterData
+Imports Infodesk.Core
+Imports Infodesk.Core.InfodeskImportSettings
+Imports Infodesk.Core.Items
+Imports Infodesk.Core.Items.MasterData
 Imports System.Runtime.InteropServices
 Imports PGK.Extensions
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement
@@ -79,7 +79,7 @@ Partial Public Class MainForm
 
             RadioGroupAskRefreshContact.EditValue = currentProfile.AskRefreshContact
 
-            txtElledexImportSubjectSeminar.Text = currentProfile.SubjectSeminar
+            txtInfodeskImportSubjectSeminar.Text = currentProfile.SubjectSeminar
 
             txtDeletedItemsFolderPath.Text = currentProfile.DeletedItemsFolderPath
 
@@ -190,11 +190,11 @@ Partial Public Class MainForm
                     .AddFormMailToTask = chkAddFormMailToTask.Checked
                     .CreateTaskSeminar = chkCreateTaskSeminar.Checked
                     .TaskSubjectSettings = TaskSubjectSettings
-                    .SubjectSeminar = txtElledexImportSubjectSeminar.Text
+                    .SubjectSeminar = txtInfodeskImportSubjectSeminar.Text
                 End With
                 currentProfile.DeletedItemsFolderPath = txtDeletedItemsFolderPath.Text
                 ' Save writes the whole configuration with all profiles, not just this one.
-                importConfig.Save(pathElledexImport)
+                importConfig.Save(pathInfodeskImport)
 
                 Try
                     ' Failing to write the local copy is ignored, so the main save still counts.
@@ -450,7 +450,7 @@ Partial Public Class MainForm
     Private Sub SetTblToCbo()
         Try
             tmpFocusedRowHandle = GridView1.FocusedRowHandle
-            Dim ProItem = CType(GridView1.GetRow(GridView1.FocusedRowHandle), ElledexImportSettings.Profile.Mapping)
+            Dim ProItem = CType(GridView1.GetRow(GridView1.FocusedRowHandle), InfodeskImportSettings.Profile.Mapping)
             If ProItem Is Nothing Then Exit Sub
 
             Dim Name = ProItem.ItemProperty
@@ -506,9 +506,9 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub TabCtrlElledexImort_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles TabCtrlElledexImort.SelectedPageChanged
+    Private Sub TabCtrlElledexImort_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles TabCtrlInfodeskImort.SelectedPageChanged
         If currentProfile Is Nothing Then Exit Sub
-        If TabCtrlElledexImort.SelectedTabPage Is pElledexImportContact Then
+        If TabCtrlInfodeskImort.SelectedTabPage Is pInfodeskImportContact Then
             ' The grid is bound to the profile's own lists, so grid edits change the profile
             ' directly.
             GridControl1.DataSource = currentProfile.ContactMappings

@@ -1,9 +1,9 @@
 Imports System.Windows.Forms
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors
-Imports Elledex.Core
-Imports Elledex.Core.Configuration.Config
-Imports Elledex.Core.Items.MasterData
+Imports Infodesk.Core
+Imports Infodesk.Core.Configuration.Config
+Imports Infodesk.Core.Items.MasterData
 Imports PGK.Extensions
 
 
@@ -45,7 +45,7 @@ Partial Public Class MainForm
 
 	Private Sub cmdDeletedItemsFolderPath_Click(sender As Object, e As EventArgs) Handles cmdDeletedItemsFolderPath.Click
 		Try
-			Dim selecteFolder As Redemption.RDOFolder = Elledex.Core.Common.RDOSession.PickFolder()
+			Dim selecteFolder As Redemption.RDOFolder = Infodesk.Core.Common.RDOSession.PickFolder()
 			If selecteFolder IsNot Nothing Then
 				' Every double backslash is removed, so "\\Mailbox\Deleted Items" is stored as
 				' "Mailbox\Deleted Items".

@@ -89,7 +89,7 @@ Partial Public Class MainForm
     Private WithEvents FolderPathTextEdit As DevExpress.XtraEditors.ButtonEdit
     Private WithEvents txtFolderPathZN As DevExpress.XtraEditors.ButtonEdit
     Private WithEvents DokumentenpfadÄndernToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents CheckBoxOIContactIDisPath As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxOIContactIDisPath As System.Windows.Forms.CheckBox
     Private WithEvents NumericUpDownOIContactIDisPath As System.Windows.Forms.NumericUpDown
     Private WithEvents GroupBox10 As System.Windows.Forms.GroupBox
     Private WithEvents CheckBox1 As System.Windows.Forms.CheckBox

@@ -1,5 +1,5 @@
-Imports Elledex.Core
-Imports Elledex.Core.Items
+Imports Infodesk.Core
+Imports Infodesk.Core.Items
 Imports PGK.Extensions
 Imports Outlook = Microsoft.Office.Interop.Outlook
 Imports System.Runtime.InteropServices

@@ -40,7 +40,7 @@ Partial Class frmOlFolderView
         '
         'FoldersArrayBindingSource
         '
-        Me.FoldersArrayBindingSource.DataSource = GetType(Elledex.Core.Configuration.Config.OutlookConfig.OLFolderConfig)
+        Me.FoldersArrayBindingSource.DataSource = GetType(Infodesk.Core.Configuration.Config.OutlookConfig.OLFolderConfig)
         '
         'FolderGridControl
         '

@@ -1,10 +1,10 @@
 Imports System.Collections.Generic
 Imports DevExpress.XtraSplashScreen
-Imports Elledex.Core
-Imports Elledex.Core.Common.OIConfig
-Imports Elledex.Core.Configuration.Config
-Imports Elledex.Core.Configuration.Config.OutlookConfig
-Imports Elledex.Forms
+Imports Infodesk.Core
+Imports Infodesk.Core.Common.OIConfig
+Imports Infodesk.Core.Configuration.Config
+Imports Infodesk.Core.Configuration.Config.OutlookConfig
+Imports Infodesk.Forms
 
 
 
@@ -65,7 +65,7 @@ Friend Class frmOlFolderView
 
                     ' A calendar already listed is looked up by EntryID and overwritten, so adding
                     ' the same person twice updates the row instead of duplicating it.
-                    Dim folder = Outlook.TerminArray.FirstOrDefault(Function(x) x.EntryID = calender.EntryID)
+                    Dim folder = OIConfig.Outlook.TerminArray.FirstOrDefault(Function(x) x.EntryID = calender.EntryID)
                     If folder.IsNull Then
                         folder = DirectCast(FoldersArrayBindingSource.AddNew, OLFolderConfig)
                     End If
@@ -109,7 +109,7 @@ Friend Class frmOlFolderView
             ' The shared-calendar button appears only when the bound data source is the very same
             ' collection instance as Outlook.TerminArray, so calendars found in TerminArray below
             ' are rows of this grid.
-            SimpleButtonAddUserCalender.Visible = FoldersArrayBindingSource.DataSource Is Outlook.TerminArray
+            SimpleButtonAddUserCalender.Visible = FoldersArrayBindingSource.DataSource Is OIConfig.Outlook.TerminArray
         Catch ex As Exception
             ex.Show
         End Try

@@ -1,0 +1,53 @@
+Imports System.IO
+Imports System.Xml.Serialization
+
+Namespace Infodesk.Core.InfodeskPhone
+
+  ''' <summary>Which contacts the phone module searches for a caller's number.</summary>
+  Public Enum ContactsIndexTyp
+    OutlookInfodesk = 0
+    OutlookInfodeskPersKontakte = 1
+    OutlookInfodeskAlleKontakte = 2
+  End Enum
+
+  Public Class OLFolderConfig
+    Public Property FolderPath As String = ""
+    Public Property EntryID As String = ""
+    Public Property StoreID As String = ""
+    Public Property FolderType As Integer
+  End Class
+
+  ''' <summary>
+  ''' The configuration of Infodesk Phone, a plain XML file (root element "InfodeskPhoneConfig")
+  ''' whose path is kept in the registry.
+  ''' </summary>
+  <XmlRoot("InfodeskPhoneConfig")>
+  Public Class Config
+
+    Private Shared ReadOnly Serializer As New XmlSerializer(GetType(Config))
+
+    Public Property LizenzName As String = ""
+    Public Property LizenzCodeV7 As String = ""
+    Public Property ContactIndexTyp As ContactsIndexTyp = ContactsIndexTyp.OutlookInfodesk
+    ''' <summary>Outlook folder of the call journal entries.</summary>
+    Public Property JournalFolder As New OLFolderConfig
+    ''' <summary>File folder of the call recordings.</summary>
+    Public Property RecordingFolderPath As String = ""
+
+    ''' <summary>Reads the configuration from path; a missing or broken file raises the error.</summary>
+    Public Shared Function Load(path As String) As Config
+      Using fs As New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+        Return DirectCast(Serializer.Deserialize(fs), Config)
+      End Using
+    End Function
+
+    ''' <summary>Writes the configuration to path; the XML is built in memory first.</summary>
+    Public Sub Save(path As String)
+      Using ms As New MemoryStream
+        Serializer.Serialize(ms, Me)
+        File.WriteAllBytes(path, ms.ToArray())
+      End Using
+    End Sub
+  End Class
+
+End Namespace
