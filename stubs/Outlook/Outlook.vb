@@ -116,7 +116,7 @@ Namespace Microsoft.Office.Interop.Outlook
 
         Public ReadOnly Property Items As Items
             Get
-                Return New Items(data.Items().Select(AddressOf ItemBase.Wrap))
+                Return New Items(data.Items().Select(AddressOf ItemBase.Wrap), data)
             End Get
         End Property
     End Class
@@ -173,10 +173,17 @@ Namespace Microsoft.Office.Interop.Outlook
         Implements IEnumerable
 
         Private ReadOnly list As List(Of ItemBase)
+        Private ReadOnly folder As StoreFolder
 
-        Friend Sub New(items As IEnumerable(Of ItemBase))
+        Friend Sub New(items As IEnumerable(Of ItemBase), Optional folder As StoreFolder = Nothing)
             list = items.ToList()
+            Me.folder = folder
         End Sub
+
+        ''' <summary>A new, unsaved item of the given message class in the folder.</summary>
+        Public Function Add(Type As Object) As Object
+            Return ItemBase.Wrap(New StoreItem(folder, CStr(Type)))
+        End Function
 
         Public ReadOnly Property Count As Integer
             Get

@@ -58,6 +58,18 @@ Namespace Infodesk.Core.Items
     End Function
 
     ''' <summary>
+    ''' Writes the master data to path. The XML is built in memory first, so a failure never leaves
+    ''' a half-written file.
+    ''' </summary>
+    Public Sub Save(path As String)
+      If String.IsNullOrWhiteSpace(path) Then Throw New ArgumentNullException(NameOf(path), "Es ist kein Pfad für die Stammdaten angegeben.")
+      Using ms As New MemoryStream
+        Serializer.Serialize(ms, Me)
+        File.WriteAllBytes(path, ms.ToArray())
+      End Using
+    End Sub
+
+    ''' <summary>
     ''' The user of that name, compared without regard to case. An unknown name gives a new user of
     ''' that name with IsNotInMDB set and no rights.
     ''' </summary>
