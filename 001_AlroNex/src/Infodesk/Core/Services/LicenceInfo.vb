@@ -26,6 +26,7 @@ Namespace Infodesk.Core
       info.LizenzCode = If(Common.OIConfig.LizenzCodeV12, "")
       If info.LizenzName.Trim() = "" OrElse info.LizenzCode.Trim() = "" Then Return info
 
+      IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(LogFilePath))
       Dim script As New InfoDeskControl.OIScript With {.PathFehlerLog = LogFilePath}
       Dim users As Double = If(Common.MDB?.Users?.Count, 0)
       info.IsValid = script.checkLc(info.LizenzCode, info.LizenzName) AndAlso script.checkLcU(users)
