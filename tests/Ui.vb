@@ -7,6 +7,8 @@ Imports System.Threading
 Public Class Ui
     ''' <summary>The message boxes answered during the last Run, as "caption: text".</summary>
     Public Shared ReadOnly Messages As New List(Of String)
+    ''' <summary>Looks at each dialog before it is answered, during the next Run.</summary>
+    Public Shared Inspect As Action(Of Form)
 
     Public Shared Sub Run(ByVal action As Action, ByVal ParamArray answers() As DialogResult)
         Messages.Clear()
@@ -29,7 +31,9 @@ Public Class Ui
             End Sub)
         worker.SetApartmentState(ApartmentState.STA)
         worker.Start()
-        If Not worker.Join(60000) Then Throw New TimeoutException(String.Join(vbLf, Messages))
+        Dim finished = worker.Join(60000)
+        Inspect = Nothing
+        If Not finished Then Throw New TimeoutException(String.Join(vbLf, Messages))
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
@@ -51,6 +55,7 @@ Public Class Ui
         For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
             Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Messages.Add(f.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(f))))
+            If Inspect IsNot Nothing Then Inspect(f)
             f.DialogResult = If(pending.Count > 0, pending.Dequeue(), DialogResult.Cancel)
         Next
     End Sub

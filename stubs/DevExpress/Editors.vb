@@ -1,6 +1,7 @@
 ' Stand-in for DevExpress WinForms editors (DevExpress.XtraEditors), each built on the Windows Forms
-' control it resembles: TextBox, ComboBox, CheckBox, NumericUpDown, DateTimePicker, CheckedListBox,
-' Panel, Label, Button, GroupBox, ProgressBar, Form and UserControl.
+' control it resembles: ComboBox, CheckBox, NumericUpDown, DateTimePicker, CheckedListBox, Panel,
+' Label, Button, GroupBox, ProgressBar, Form and UserControl. TextEdit and the editors derived from it
+' are, as in DevExpress, no TextBox: a Control that hosts one.
 
 Namespace DevExpress.XtraEditors
 Public Enum LabelAutoSizeMode
@@ -21,20 +22,31 @@ Public Class XtraUserControl
 End Class
 
 ''' <summary>
-''' A TextBox whose EditValue is the value shown: Nothing at first, the text after typing, or the
-''' object code assigns. EditValueChanged follows each change of it.
+''' A control around a docked TextBox (as DevExpress' own editors, it is no TextBox itself) whose
+''' EditValue is the value shown: Nothing at first, the text after typing, or the object code
+''' assigns. EditValueChanged follows each change of it. Text, keys, clicks and focus pass between
+''' it and the inner box, which has no name.
 ''' </summary>
 Public Class TextEdit
-	Inherits TextBox
+	Inherits Control
 	Implements IEditValue
 
 	Private ReadOnly _props As RepositoryItemTextEdit
 	Private _value As Object
 	Private _setting As Boolean
 	Private _tip As String
+	Protected ReadOnly Box As New TextBox With {.Dock = DockStyle.Fill}
 	Public Event EditValueChanged As EventHandler
 
 	Public Sub New()
+		SetStyle(ControlStyles.Selectable, False)
+		Controls.Add(Box)
+		AddHandler Box.TextChanged, Sub(s, e) OnTextChanged(e)
+		AddHandler Box.KeyDown, Sub(s, e) OnKeyDown(e)
+		AddHandler Box.KeyPress, Sub(s, e) OnKeyPress(e)
+		AddHandler Box.KeyUp, Sub(s, e) OnKeyUp(e)
+		AddHandler Box.Click, Sub(s, e) OnClick(e)
+		AddHandler Box.DoubleClick, Sub(s, e) OnDoubleClick(e)
 		_props = CreateProperties()
 		_props.Owner = Me
 		_props.Changed = AddressOf ApplyProperties
@@ -51,6 +63,12 @@ Public Class TextEdit
 		End Get
 	End Property
 
+	Protected Overrides ReadOnly Property DefaultSize As Size
+		Get
+			Return New Size(100, 20)
+		End Get
+	End Property
+
 	Public Property ToolTipIconType As ToolTipIconType
 
 	Public Property ToolTip As String
@@ -60,8 +78,35 @@ Public Class TextEdit
 		Set(v As String)
 			_tip = v
 			SetTip(Me, v)
+			SetTip(Box, v)
 		End Set
 	End Property
+
+	Public Overrides Property Text As String
+		Get
+			Return If(Box Is Nothing, "", Box.Text)
+		End Get
+		Set(v As String)
+			If Box IsNot Nothing Then Box.Text = v
+		End Set
+	End Property
+
+	Public Property SelectionStart As Integer
+		Get
+			Return Box.SelectionStart
+		End Get
+		Set(v As Integer)
+			Box.SelectionStart = v
+		End Set
+	End Property
+
+	Public Sub SelectAll()
+		Box.SelectAll()
+	End Sub
+
+	Public Sub ScrollToCaret()
+		Box.ScrollToCaret()
+	End Sub
 
 	Public Overridable Property EditValue As Object Implements IEditValue.EditValue
 		Get
@@ -90,12 +135,23 @@ Public Class TextEdit
 	End Function
 
 	Protected Overridable Sub ApplyProperties()
-		MyBase.ReadOnly = _props.ReadOnly
+		Box.ReadOnly = _props.ReadOnly
 	End Sub
 
 	Protected Overrides Sub OnCreateControl()
 		ApplyProperties()
 		MyBase.OnCreateControl()
+		PerformLayout() ' Mono shrinks a multi-line box to one line when it makes its handle
+	End Sub
+
+	''' <summary>Focus and Select go to the inner box.</summary>
+	Protected Overrides Sub OnGotFocus(e As EventArgs)
+		MyBase.OnGotFocus(e)
+		Box.Focus()
+	End Sub
+
+	Protected Overrides Sub [Select](directed As Boolean, forward As Boolean)
+		Box.Select()
 	End Sub
 
 	Protected Sub RaiseEditValueChanged()
@@ -118,8 +174,8 @@ Public Class MemoEdit
 	Inherits TextEdit
 
 	Public Sub New()
-		Multiline = True
-		AcceptsReturn = True
+		Box.Multiline = True
+		Box.AcceptsReturn = True
 		ApplyProperties()
 	End Sub
 
@@ -135,7 +191,7 @@ Public Class MemoEdit
 
 	Protected Overrides Sub ApplyProperties()
 		MyBase.ApplyProperties()
-		ScrollBars = Properties.ScrollBars
+		Box.ScrollBars = Properties.ScrollBars
 	End Sub
 End Class
 
@@ -201,8 +257,8 @@ Public Class ButtonEdit
 		MyBase.ApplyProperties()
 		Dim p = Properties
 		If p.TextEditStyle <> TextEditStyles.Standard Then
-			MyBase.ReadOnly = True
-			BackColor = SystemColors.Window
+			Box.ReadOnly = True
+			Box.BackColor = SystemColors.Window
 		End If
 		If _buttons IsNot Nothing AndAlso Not p.ButtonsChanged Then Return
 		p.ButtonsChanged = False
@@ -576,8 +632,8 @@ Public Class CheckedComboBoxEdit
 
 	Protected Overrides Sub ApplyProperties()
 		MyBase.ApplyProperties()
-		MyBase.ReadOnly = True
-		BackColor = SystemColors.Window
+		Box.ReadOnly = True
+		Box.BackColor = SystemColors.Window
 		EditValue = Joined(Function(i) Convert.ToString(i.Value))
 	End Sub
 

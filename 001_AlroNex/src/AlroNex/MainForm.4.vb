@@ -287,7 +287,7 @@ Partial Public Class MainForm
                 Dim arr = item.ToolTipText.Split(";")
                 cboValues = ""
                 arr.ForEach(Sub(dd)
-                                cboValues &= dd
+                                cboValues &= dd & ";"
                             End Sub)
                 If cboValues.EndsWith(";") Then
                     cboValues = cboValues.Substring(0, cboValues.Length - 1)
@@ -480,9 +480,8 @@ Partial Public Class MainForm
         Try
             Dim s As String
             For Each s In Directory.GetDirectories(pathSource)
-                ' The substring keeps the leading backslash. For example, "...\Signatures\Sig1"
-                ' gives "\Sig1", which is appended to pathDest.
-                Dim d = pathDest & s.Substring(s.LastIndexOf("\"))
+                ' For example, "...\Signatures\Sig1" gives "\Sig1", which is appended to pathDest.
+                Dim d = pathDest & "\" & Path.GetFileName(s)
 
                 If Not Directory.Exists(d) Then
                     Directory.CreateDirectory(d)
@@ -493,7 +492,7 @@ Partial Public Class MainForm
 
             For Each pathF In Directory.GetFiles(pathSource)
                 ' Existing files of the same name are overwritten.
-                File.Copy(pathF, pathDest & pathF.Substring(pathF.LastIndexOf("\")), True)
+                File.Copy(pathF, pathDest & "\" & Path.GetFileName(pathF), True)
             Next pathF
 
         Catch ex As Exception
