@@ -255,4 +255,24 @@ Public Class MainFormTests
         Assert.True(File.Exists(Path.Combine(published, "Gruss-Dateien", "logo.png")))
         Assert.False(File.Exists(Path.Combine(published, "alt.htm")))
     End Sub
+
+    <Fact>
+    Public Sub PathsFollowTheSpaceRuleAndRefuseTheConfiguration()
+        Dim docs = Path.Combine(folder, "Dokumente")
+        Ui.Choose(Path.Combine(folder, "Config", "Outlook Infodesk Config.xml"), Path.Combine(folder, "Mit Leerzeichen"), docs)
+        Ui.Run(
+            Sub()
+                Dim form = Start()
+                form.TabCtrl.SelectedTab = form.pPath
+                form.cmdStammdaten.PerformClick()
+                Assert.Equal(masterData, form.txtStammdaten.Text)
+                form.cmdDokumente.PerformClick()
+                Assert.Equal(folder & "\Docs", form.txtDokumente.Text)
+                form.cmdDokumente.PerformClick()
+                form.SpeichernToolStripMenuItem.PerformClick()
+            End Sub, DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK)
+        Assert.True(Ui.Messages(1).Contains("NICHT die Outlook Infodesk Config.xml"), String.Join(vbLf, Ui.Messages))
+        Assert.Contains("Leerzeichen im Dokumentenpfad zulassen", Ui.Messages(3))
+        Assert.Equal(docs, Saved().Documents.RootPath)
+    End Sub
 End Class

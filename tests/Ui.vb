@@ -60,6 +60,21 @@ Public Class Ui
         Next
     End Sub
 
+    ''' <summary>The paths the user picks in the next file or folder dialogs, in order.</summary>
+    Public Shared Sub Choose(ByVal ParamArray paths() As String)
+        Dim pending As New Queue(Of String)(paths)
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Inspect = Sub(f)
+                      Dim dialog = f.GetType().GetField("owner", flags)?.GetValue(f)
+                      If TypeOf dialog Is FolderBrowserDialog Then DirectCast(dialog, FolderBrowserDialog).SelectedPath = pending.Dequeue()
+                      If TypeOf dialog Is FileDialog Then
+                          ' Types the file name into the dialog and presses its Open button.
+                          DirectCast(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), Control).Text = pending.Dequeue()
+                          DirectCast(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
+                      End If
+                  End Sub
+    End Sub
+
     ''' <summary>A fresh folder for one test.</summary>
     Public Shared Function TempFolder() As String
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "oitest-" & Guid.NewGuid().ToString("N").Substring(0, 8))

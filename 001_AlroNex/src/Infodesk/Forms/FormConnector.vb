@@ -36,17 +36,17 @@ Namespace Infodesk.Forms
       Private ReadOnly txtConfigPath As New TextEdit With {.Name = "txtConfigPath", .Location = New Point(12, 32), .Width = 340}
       Private WithEvents cmdBrowse As New SimpleButton With {.Name = "cmdBrowse", .Text = "Durchsuchen...", .Location = New Point(358, 30), .Size = New Size(90, 23)}
       Private ReadOnly lblHinweis As New LabelControl With {.Name = "lblHinweis", .AutoSizeMode = LabelAutoSizeMode.None,
-        .Location = New Point(12, 64), .Size = New Size(436, 40)}
-      Private WithEvents cmdOK As New SimpleButton With {.Name = "cmdOK", .Text = "OK", .Location = New Point(292, 112), .Size = New Size(75, 23)}
+        .Location = New Point(12, 64), .Size = New Size(436, 54)}
+      Private WithEvents cmdOK As New SimpleButton With {.Name = "cmdOK", .Text = "OK", .Location = New Point(292, 124), .Size = New Size(75, 23)}
       Private WithEvents cmdCancel As New SimpleButton With {.Name = "cmdCancel", .Text = "Abbrechen", .DialogResult = DialogResult.Cancel,
-        .Location = New Point(373, 112), .Size = New Size(75, 23)}
+        .Location = New Point(373, 124), .Size = New Size(75, 23)}
       Private ReadOnly OpenFileDialog1 As New OpenFileDialog With {.FileName = Settings.ConfigFileName,
         .Filter = "Outlook Infodesk Config.xml|*.xml|Alle Dateien|*.*", .Title = "Bitte geben Sie den Pfad der Outlook Infodesk Config.xml an"}
 
       Public Sub New()
         Text = "Outlook Infodesk - Benutzer-Einstellungen"
         Name = "FormConnector"
-        ClientSize = New Size(460, 147)
+        ClientSize = New Size(460, 159)
         FormBorderStyle = FormBorderStyle.FixedDialog
         MaximizeBox = False
         MinimizeBox = False
