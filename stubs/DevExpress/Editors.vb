@@ -555,6 +555,8 @@ Public Class ComboBoxEdit
 	End Sub
 
 	Protected Overrides Sub OnSelectedValueChanged(e As EventArgs)
+		' Mono raises this before SelectedIndexChanged: EditValue follows the selection first.
+		If Not _sync AndAlso Not _setting AndAlso SelectedIndex >= 0 Then SetValue(ItemValue(SelectedItem))
 		If Not _sync AndAlso Not _props.EventsLocked Then MyBase.OnSelectedValueChanged(e)
 	End Sub
 

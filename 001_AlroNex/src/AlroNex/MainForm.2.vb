@@ -425,8 +425,8 @@ Partial Public Class MainForm
 
             ' With no config passed in, a folder path that is already configured yields Nothing,
             ' so no duplicate is added. When an existing config is passed, this check is skipped
-            ' and that config is overwritten.
-            If folderConfig.IsNull AndAlso Common.OIConfig.Outlook.GetAllFolders.Any(Function(ar) ar.FolderPath = folder.FolderPath) Then
+            ' and that config is overwritten. Paths are compared as stored, without the "\\".
+            If folderConfig.IsNull AndAlso Common.OIConfig.Outlook.GetAllFolders.Any(Function(ar) ar.FolderPath = folder.FolderPath.Replace("\\", "")) Then
                 Return Nothing
             End If
 

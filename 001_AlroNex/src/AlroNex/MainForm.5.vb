@@ -377,6 +377,8 @@ Partial Public Class MainForm
 
             SetContactItemProps()
             SetTaskItemProps()
+            ' Filled before the profile loads, so the profile's folders stay selected.
+            SetOLFolderNamesToCbo()
 
             ' Without an import settings file, no profiles are loaded and a new profile is
             ' started.
@@ -385,8 +387,6 @@ Partial Public Class MainForm
             Else
                 NewProfile(False)
             End If
-
-            SetOLFolderNamesToCbo()
 
         Catch ex As Exception
             Common.ShowError(ex, True, "")

@@ -10,7 +10,12 @@ Namespace AlroNex
 Public Class StartWizardForm
     Dim installConfig As Config
     Private flagCancel As Boolean 'Flag Abbruch klicken
-    Private Shared backuppathzip As String = IO.Path.Combine(Common.PublicReportsPath, "Backup(V30).zip")
+    ' Read at each use: the reports folder follows the configuration loaded or registered by then.
+    Private Shared ReadOnly Property backuppathzip As String
+        Get
+            Return IO.Path.Combine(Common.PublicReportsPath, "Backup(V30).zip")
+        End Get
+    End Property
 
     ''' <summary>
     ''' Next and Cancel on the welcome page are disabled until the user picks an installation type.
@@ -120,9 +125,9 @@ Public Class StartWizardForm
             WizardPageFinish.AllowNext = False
             If raFolderSelect.Checked Then
                 Dim OLCommonFolder As Outlook.Folder = Common.OutlookInstance.Session.PickFolder
-                ' An empty FolderPath counts as no folder chosen. Choosing to retry re-enters
-                ' InstallOL recursively.
-                If OLCommonFolder.FolderPath = "" Then
+                ' A cancelled dialog (Nothing) or an empty FolderPath counts as no folder chosen.
+                ' Choosing to retry re-enters InstallOL recursively.
+                If OLCommonFolder Is Nothing OrElse OLCommonFolder.FolderPath = "" Then
                     Me.Select()
                     If ShowMsgBox(Me, "Sie müssen einen Outlook Ordner auswählen, damit die Outlook Infodesk-Ordner kopiert werden können! Möchten Sie den Vorgang wiederholen?", vbYesNo, vbQuestion) = vbYes Then
                         InstallOL()
