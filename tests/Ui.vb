@@ -16,6 +16,11 @@ Public Class Ui
         Dim failure As Exception = Nothing
         Dim worker As New Thread(
             Sub()
+                ' Mono's WindowsFormsSynchronizationContext posts to one static control, made on the first UI
+                ' thread; pointed at a control of this thread, BackgroundWorker's events reach this run.
+                Dim invoker As New Control
+                invoker.CreateControl()
+                GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.SetValue(Nothing, invoker)
                 Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
                 AddHandler timer.Tick, Sub() Answer(pending)
                 timer.Start()
