@@ -2,6 +2,7 @@
 ' HKCU\Software\Outlook Infodesk as the installation assistant registers it, an empty Outlook store,
 ' and MainForm started as AlroNex without a switch starts it.
 Imports AlroNex
+Imports Infodesk.Core
 Imports Infodesk.Core.Configuration
 Imports Microsoft.Win32
 
@@ -29,6 +30,8 @@ Public MustInherit Class AlroNexTest
         config.Save(configPath)
         Register(configPath)
         Environment.SetEnvironmentVariable("OUTLOOK_STORE", store)
+        ' Nothing loaded yet, as at the program's start.
+        Common.OIConfig = Nothing
     End Sub
 
     Friend Shared Sub Register(ByVal path As String)

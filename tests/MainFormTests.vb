@@ -13,7 +13,7 @@ Public Class MainFormTests
         Register(Nothing)
         Dim wizard As String = Nothing
         Ui.Inspect = Sub(f) If wizard Is Nothing Then wizard = f.GetType().Name
-        Ui.Run(Sub() Start(), DialogResult.Cancel, DialogResult.OK)
+        Ui.Run(Sub() Program.Main(), DialogResult.Cancel, DialogResult.OK)
         Assert.True("StartWizardForm" = wizard, String.Join(vbLf, Ui.Messages))
         Assert.Contains("Es konnte kein Pfad für die Konfiguration gefunden werden", Ui.Messages.Last())
     End Sub
@@ -21,14 +21,14 @@ Public Class MainFormTests
     <Fact>
     Public Sub MissingOrLockedConfigEndsWithItsMessage()
         Register(folder & "\Config\fehlt.xml")
-        Ui.Run(Sub() Start(), DialogResult.OK)
+        Ui.Run(Sub() Program.Main(), DialogResult.OK)
         Assert.Contains("Die Konfiguration konnte nicht gefunden werden", Ui.Messages.Single())
 
         Register(configPath)
         Dim file = Path.Combine(folder, "Config", "Outlook Infodesk Config.xml")
         Process.Start("chattr", $"+i ""{file}""").WaitForExit()
         Try
-            Ui.Run(Sub() Start(), DialogResult.OK)
+            Ui.Run(Sub() Program.Main(), DialogResult.OK)
         Finally
             Process.Start("chattr", $"-i ""{file}""").WaitForExit()
         End Try
@@ -38,17 +38,21 @@ Public Class MainFormTests
     <Fact>
     Public Sub UserChecksAgainstMasterDataEndTheProgram()
         Dim user = Environment.UserName
+        ' With a licence to check, the Load would show the licence box after a refusal.
+        config.LizenzName = "Test GmbH"
+        config.LizenzCodeV12 = "1234567890-12345678-1"
+        config.Save(configPath)
         For Each c In {({"<User><Name>Jemand</Name></User>", "nicht in den Stammdaten"}),
                        ({$"<User><Name>{user}</Name></User><User><Name>Chef</Name><AdminModus>true</AdminModus></User>", "keine Berechtigung"}),
                        ({$"<User><Name>{user}</Name><Inactiv>true</Inactiv></User>", "wurde deaktiviert"}),
                        ({$"<User><Name>{user}</Name><DummyUser>true</DummyUser></User>", "kann nicht zum Starten genutzt werden"})}
             WriteMasterData("<Users>" & c(0) & "</Users>")
-            Ui.Run(Sub() Start(), DialogResult.OK)
+            Ui.Run(Sub() Program.Main(), DialogResult.OK)
             Assert.Contains(c(1), Ui.Messages.Single())
         Next
         WriteMasterData($"<Users><User><Name>{user}</Name><AdminModus>true</AdminModus></User></Users>")
-        Ui.Run(Sub() Assert.True(Start().Visible))
-        Assert.Empty(Ui.Messages)
+        Ui.Run(Sub() Assert.True(Start().Visible), DialogResult.OK)
+        Assert.Contains("Lizenzcode ungültig", Ui.Messages.Single())
     End Sub
 
     <Fact>

@@ -20,7 +20,6 @@ Public Class WizardTests
         Register(Nothing)
         Registry.CurrentUser.CreateSubKey(Key).DeleteValue("OIDeactivate", False)
         Environment.SetEnvironmentVariable("OUTLOOK_PICKFOLDER", Nothing)
-        Common.OIConfig = Nothing
     End Sub
 
     Private Shared Function Value(name As String) As Object

@@ -14,7 +14,7 @@ Partial Public Class MainForm
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             Init_Labels()
-            Init()
+            If Not Init() Then Return
             InitRadioGroupUPRefreshOptions()
             InitCboDecryptedEMailSaveOptions()
             InitCboPdfConvertDocType()
@@ -33,9 +33,10 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Loads the shared config, requires write access to it and checks the current user against the
-    ''' master data. Any failure exits the application before the form can be used.
+    ''' master data. Any failure exits the application before the form can be used: it returns False,
+    ''' and the Load stops there.
     ''' </summary>
-    Private Sub Init()
+    Private Function Init() As Boolean
         Try
             Indexer.InitInMemoryDataStore()
 
@@ -52,7 +53,7 @@ Partial Public Class MainForm
                     Dim text = "Es konnte kein Pfad für die Konfiguration gefunden werden. Bitte überprüfen Sie in der Registry unter HKEY_CURRENT_USER\Software\Outlook Infodesk\OIConfigPath den Pfad der Datei Outlook Infodesk Config.xml"
                     ShowMsgBox(Me, text)
                     Application.Exit()
-                    Return
+                    Return False
                 End If
             End If
 
@@ -61,7 +62,7 @@ Partial Public Class MainForm
             Else
                 ShowMsgBox($"Die Konfiguration konnte nicht gefunden werden. Bitte überprüfen Sie den Pfad: {vbCrLf}{vbCrLf}{OIConfigPath}")
                 Application.Exit()
-                Return
+                Return False
             End If
 
 
@@ -77,7 +78,7 @@ Partial Public Class MainForm
             Else
                 ' This Return skips the settings load, leaves isFormOpen False and skips the later
                 ' visibility setting.
-                Return
+                Return True
             End If
 
             settings.Load(Me)
@@ -148,7 +149,7 @@ Partial Public Class MainForm
                         ShowMsgBox(Me, "Der aktuelle Benutzer ist nicht in den Stammdaten.")
                         isFormOpen = False
                         Application.Exit()
-                        Return
+                        Return False
                     End If
 
                     ' Admin rights are only demanded once at least one admin user exists.
@@ -156,34 +157,34 @@ Partial Public Class MainForm
                         ShowMsgBox(Me, "Sie haben keine Berechtigung die Konfiguration zu bearbeiten!")
                         isFormOpen = False
                         Application.Exit()
-                        Return
+                        Return False
                     End If
 
                     If User.Inactiv AndAlso Common.MDB.Users.Count > 0 Then
                         ShowMsgBox(Me, "Der aktuelle Benutzer wurde deaktiviert.")
                         isFormOpen = False
                         Application.Exit()
-                        Return
+                        Return False
                     End If
 
                     If User.DummyUser AndAlso Common.MDB.Users.Count > 0 Then
                         ShowMsgBox(Me, "Der aktuelle Benutzer kann nicht zum Starten genutzt werden!")
                         isFormOpen = False
                         Application.Exit()
-                        Return
+                        Return False
                     End If
                 Else
                     ShowMsgBox(Me, "Es ist ein Fehler beim Laden der Stammdaten aufgetreten. Führen Sie den Installationsassistenten erneut aus oder wenden sich an Ihren Administrator!")
                     isFormOpen = False
                     Application.Exit()
-                    Return
+                    Return False
                 End If
             Catch ex As Exception
                 ex.Save()
                 ShowMsgBox(Me, "Es ist ein Fehler beim Laden der Stammdaten aufgetreten. Führen Sie den Installationsassistenten erneut aus oder wenden sich an Ihren Administrator!")
                 isFormOpen = False
                 Application.Exit()
-                Return
+                Return False
             End Try
 
             Dim fileParts = New Infodesk.Core.Documents.FileNameOptions(Common.OIConfig.Documents.DocNameConfigValues).GetFileNamePartsSorted()
@@ -229,14 +230,14 @@ Partial Public Class MainForm
         Catch ex As UnauthorizedAccessException
             ShowMsgBox(Me, "Die Outlook AlroNex.xml konnte nicht geöffnet werden. Sie keine haben Berechtigung die Datei zu ändern!")
             Application.Exit()
-            Return
+            Return False
         Catch ex As Exception
             Common.ShowError(ex)
         End Try
 
         gpTerminImport.Visible = Common.OIConfig.EnableTimeImport
-
-    End Sub
+        Return True
+    End Function
 
     Private Sub frmMain_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If isFormOpen Then
