@@ -2,6 +2,7 @@
 ' HKCU\Software\Outlook Infodesk, checks the user against the master data, shows every setting and
 ' saves the edited settings back.
 Imports AlroNex
+Imports Infodesk.Core
 Imports Infodesk.Core.Configuration
 Imports Microsoft.Win32
 
@@ -71,6 +72,26 @@ Public Class MainFormTests
                 Assert.Equal({"Beratung", "Schulung"}, form.cboInfodeskTimeStandard.Items.Cast(Of Object).Select(Function(x) form.cboInfodeskTimeStandard.GetItemText(x)))
                 Assert.Equal("Schulung", form.cboInfodeskTimeStandard.Text)
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpensAConfigurationRegisteredWithSlashesOnly()
+        Register(Path.Combine(folder, "Config", "Outlook Infodesk Config.xml"))
+        Dim import As New InfodeskImportSettings
+        import.Profiles.Add(New InfodeskImportSettings.Profile With {.ProfileName = "Web"})
+        import.Save(Path.Combine(folder, "Config", "InfodeskImport.xml"))
+        WriteMasterData("<Users><User><Name>Jemand</Name></User></Users>")
+        Ui.Run(Sub() Program.Main(), DialogResult.OK)
+        Assert.Contains("nicht in den Stammdaten", Ui.Messages.Single())
+
+        WriteMasterData("<Users/>")
+        Ui.Run(
+            Sub()
+                Dim form = Start()
+                form.TabCtrl.SelectedTab = form.pInfodeskImport
+                Assert.Equal("Web", Find(Of DevExpress.XtraEditors.ComboBoxEdit)(form, "cboProfile").EditValue)
+            End Sub)
+        Assert.Empty(Ui.Messages)
     End Sub
 
     <Fact>

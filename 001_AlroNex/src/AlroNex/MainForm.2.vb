@@ -84,9 +84,8 @@ Partial Public Class MainForm
             settings.Load(Me)
 
             ' Puts InfodeskImport.xml beside the config file, e.g. "C:\OI\Outlook Infodesk
-            ' Config.xml" becomes "C:\OI\InfodeskImport.xml". A path without a backslash makes
-            ' Substring throw, and the general handler below catches it.
-            pathInfodeskImport = Common.OIConfig.ConfigPath.Substring(0, Common.OIConfig.ConfigPath.LastIndexOf("\")) & "\InfodeskImport.xml"
+            ' Config.xml" becomes "C:\OI\InfodeskImport.xml", also where the path has only "/".
+            pathInfodeskImport = Common.ConfigFolderPath & "\InfodeskImport.xml"
 
             'chkIndex1
             If txtIndex1.Text = "" Then
