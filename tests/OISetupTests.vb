@@ -158,6 +158,22 @@ Public Class OISetupTests
                 MDIForm1.DefInstance.Close()
             End Sub, DialogResult.Yes)
         Assert.Equal(saved, File.ReadAllText(iniPath))
+
+        ' Run as MDIForm1.Main runs it, closed twice: Abbrechen stays open, Nein ends the program unsaved.
+        Ui.Run(
+            Sub()
+                MDIForm1.DefInstance = Nothing
+                Dim close As New System.Windows.Forms.Timer With {.Interval = 300}
+                AddHandler close.Tick, Sub()
+                                           frm_setup.DefInstance.txt_Vorwahl.Text = "089"
+                                           MDIForm1.DefInstance.Close()
+                                       End Sub
+                close.Start()
+                MDIForm1.Main()
+                close.Stop()
+            End Sub, DialogResult.Cancel, DialogResult.No)
+        Assert.Equal({"Outlook AlroNex: Setup speichern?", "Outlook AlroNex: Setup speichern?"}, Ui.Messages)
+        Assert.Equal(saved, File.ReadAllText(iniPath))
     End Sub
 
     <Fact>

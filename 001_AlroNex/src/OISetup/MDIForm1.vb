@@ -58,8 +58,8 @@ Partial Friend Class MDIForm1
 			' The result of SaveSetup decides whether closing goes on.
 			Cancel = SaveSetup
 		ElseIf Success = MsgBoxResult.No Then 
-			' For No, Cancel keeps the value the event came in with.
-			System.Windows.Forms.Application.Exit()
+			' For No, Cancel keeps the value the event came in with: the main window closes unsaved,
+			' and that ends the program.
 		ElseIf Success = MsgBoxResult.Cancel Then 
 			Cancel = True
 		End If
