@@ -12,8 +12,6 @@ Namespace Infodesk.Core
 
     Public Const FileName As String = "InfodeskImport.xml"
 
-    Private Shared ReadOnly Serializer As New XmlSerializer(GetType(InfodeskImportSettings))
-
     ''' <summary>Where the subject of an imported task comes from.</summary>
     Public Enum eTaskSubjectSettings
       MailSubject = 0
@@ -33,19 +31,14 @@ Namespace Infodesk.Core
     ''' <summary>Reads the settings from path; without a file there are no profiles yet.</summary>
     Public Shared Function Load(path As String) As InfodeskImportSettings
       If Not File.Exists(path) Then Return New InfodeskImportSettings
-      Using fs As New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-        Return DirectCast(Serializer.Deserialize(fs), InfodeskImportSettings)
-      End Using
+      Return XmlFile.Read(Of InfodeskImportSettings)(path)
     End Function
 
     ''' <summary>Writes all profiles to path, making its folder when needed.</summary>
     Public Sub Save(path As String)
       Dim folder = IO.Path.GetDirectoryName(path)
       If folder <> "" AndAlso Not Directory.Exists(folder) Then Directory.CreateDirectory(folder)
-      Using ms As New MemoryStream
-        Serializer.Serialize(ms, Me)
-        File.WriteAllBytes(path, ms.ToArray())
-      End Using
+      XmlFile.Write(path, Me)
     End Sub
 
     Public Class Profile

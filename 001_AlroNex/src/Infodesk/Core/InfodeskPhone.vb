@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Xml.Serialization
 
 Namespace Infodesk.Core.InfodeskPhone
@@ -23,8 +22,6 @@ Namespace Infodesk.Core.InfodeskPhone
   ''' </summary>
   <XmlRoot("InfodeskPhoneConfig")>
   Public Class Config
-
-    Private Shared ReadOnly Serializer As New XmlSerializer(GetType(Config))
 
     Public Property LizenzName As String = ""
     Public Property LizenzCodeV7 As String = ""
@@ -62,17 +59,12 @@ Namespace Infodesk.Core.InfodeskPhone
 
     ''' <summary>Reads the configuration from path; a missing or broken file raises the error.</summary>
     Public Shared Function Load(path As String) As Config
-      Using fs As New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-        Return DirectCast(Serializer.Deserialize(fs), Config)
-      End Using
+      Return XmlFile.Read(Of Config)(path)
     End Function
 
-    ''' <summary>Writes the configuration to path; the XML is built in memory first.</summary>
+    ''' <summary>Writes the configuration to path.</summary>
     Public Sub Save(path As String)
-      Using ms As New MemoryStream
-        Serializer.Serialize(ms, Me)
-        File.WriteAllBytes(path, ms.ToArray())
-      End Using
+      XmlFile.Write(path, Me)
     End Sub
   End Class
 

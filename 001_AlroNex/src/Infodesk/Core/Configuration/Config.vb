@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Xml.Serialization
 
 Namespace Infodesk.Core.Configuration
@@ -8,8 +7,6 @@ Namespace Infodesk.Core.Configuration
   ''' </summary>
   <XmlRoot("Config")>
   Partial Public Class Config
-
-    Private Shared ReadOnly Serializer As New XmlSerializer(GetType(Config))
 
 #Region "Allgemein"
     ''' <summary>The file this configuration was loaded from or last saved to (not stored in the file).</summary>
@@ -43,11 +40,9 @@ Namespace Infodesk.Core.Configuration
     ''' </summary>
     Public Shared Function Load(path As String) As Config
       Try
-        Using fs As New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-          Dim cfg = DirectCast(Serializer.Deserialize(fs), Config)
-          cfg.ConfigPath = path
-          Return cfg
-        End Using
+        Dim cfg = XmlFile.Read(Of Config)(path)
+        cfg.ConfigPath = path
+        Return cfg
       Catch ex As Exception
         ex.Save($"Die Konfiguration {path} konnte nicht geladen werden.")
         Return Nothing
@@ -60,15 +55,11 @@ Namespace Infodesk.Core.Configuration
     End Sub
 
     ''' <summary>
-    ''' Writes the configuration to path and remembers it as ConfigPath. The XML is built in memory
-    ''' first, so a failure never leaves a half-written file.
+    ''' Writes the configuration to path and remembers it as ConfigPath.
     ''' </summary>
     Public Sub Save(path As String)
       If String.IsNullOrWhiteSpace(path) Then Throw New ArgumentNullException(NameOf(path), "Es ist kein Pfad für die Konfiguration angegeben.")
-      Using ms As New MemoryStream
-        Serializer.Serialize(ms, Me)
-        File.WriteAllBytes(path, ms.ToArray())
-      End Using
+      XmlFile.Write(path, Me)
       ConfigPath = path
     End Sub
 

@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Reflection
 Imports System.Xml.Serialization
 
@@ -10,8 +9,6 @@ Namespace Infodesk.Core.Items
   ''' </summary>
   <XmlRoot("MasterData")>
   Public Class MasterData
-
-    Private Shared ReadOnly Serializer As New XmlSerializer(GetType(MasterData))
 
     <XmlArrayItem("User")> Public Property Users As New List(Of User)
     <XmlArrayItem("Working")> Public Property Workings As New List(Of Entry)
@@ -52,21 +49,13 @@ Namespace Infodesk.Core.Items
 
     ''' <summary>Reads the master data from path; a missing or broken file raises the error.</summary>
     Public Shared Function LoadMasterData(path As String) As MasterData
-      Using fs As New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-        Return DirectCast(Serializer.Deserialize(fs), MasterData)
-      End Using
+      Return XmlFile.Read(Of MasterData)(path)
     End Function
 
-    ''' <summary>
-    ''' Writes the master data to path. The XML is built in memory first, so a failure never leaves
-    ''' a half-written file.
-    ''' </summary>
+    ''' <summary>Writes the master data to path.</summary>
     Public Sub Save(path As String)
       If String.IsNullOrWhiteSpace(path) Then Throw New ArgumentNullException(NameOf(path), "Es ist kein Pfad für die Stammdaten angegeben.")
-      Using ms As New MemoryStream
-        Serializer.Serialize(ms, Me)
-        File.WriteAllBytes(path, ms.ToArray())
-      End Using
+      XmlFile.Write(path, Me)
     End Sub
 
     ''' <summary>
