@@ -34,6 +34,15 @@ Public Class MainFormTests
             Process.Start("chattr", $"-i ""{file}""").WaitForExit()
         End Try
         Assert.Contains("Sie keine haben Berechtigung die Datei zu ändern", Ui.Messages.Single())
+
+        ' A configuration that can't be read ends the program too, as does any other failure of the start.
+        IO.File.WriteAllText(file, "kaputt")
+        Ui.Run(Sub() Program.Main(), DialogResult.OK)
+        Assert.Contains("konnte nicht geöffnet werden", Ui.Messages.Single())
+        config.Save(configPath)
+        IO.File.WriteAllText(Path.Combine(folder, "Config", "APIOI.xml"), "kaputt")
+        Ui.Run(Sub() Program.Main(), DialogResult.OK)
+        Assert.Contains("Fehler", Ui.Messages.Single())
     End Sub
 
     <Fact>
@@ -199,6 +208,7 @@ Public Class MainFormTests
                 Assert.Equal("A;B;C", form.lstUP.Items(1).ToolTipText)
                 Dim ds = form.DSCreate()
                 Assert.Equal(3, ds.UserProperty.Rows.Count)
+                Assert.Equal("A;B;C", ds.UserProperty.Rows(1)("CBOValues"))
                 form.lstUP.Items.Clear()
                 form.DSLoad(ds)
                 Assert.Equal({"Ja/Nein", "Text", "Datum"}, form.lstUP.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))

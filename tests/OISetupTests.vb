@@ -53,6 +53,14 @@ Public Class OISetupTests
     End Sub
 
     <Fact>
+    Public Sub AValueThatFailsToLoadIsReportedOnce()
+        CreateDefaultIni()
+        ini.SetValue("WiedervorlageTermine", "Buchung", "abc")
+        Ui.Run(Sub() Assert.Equal("Projekt", Start().txt_FeldbezeichnerVorgang(1).Text), DialogResult.OK)
+        Assert.Contains("Es wurde eine neue INI-Datei", Ui.Messages.Single())
+    End Sub
+
+    <Fact>
     Public Sub IndexBoxesAndPathPreviewFollowEachOther()
         CreateDefaultIni()
         Ui.Run(
@@ -188,6 +196,9 @@ Public Class OISetupTests
                 Dim f = Start()
                 f.cmd_adrOrdner.PerformClick()
                 Dim tree = frm_folderTree.DefInstance
+                ' Choosing before a folder is selected does nothing.
+                tree.Command2.PerformClick()
+                Assert.False(tree.IsDisposed)
                 Assert.Equal({"Outlook Infodesk", "Postfach"}, tree.tvwRoot.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
                 tree.tvwRoot.Nodes(0).Expand()
                 Dim addresses = tree.tvwRoot.Nodes(0).Nodes.Cast(Of TreeNode).Single()

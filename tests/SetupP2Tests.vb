@@ -95,6 +95,8 @@ Public Class SetupP2Tests
                 Assert.Equal("D:\OutlookInfodeskDaten", form.TextBox1.Text)
                 form.TextBox1.Text = "D:\\OutlookInfodeskDaten"
                 Assert.Equal("D:\OutlookInfodeskDaten", form.TextBox1.Text)
+                form.TextBox1.Text = "\\srv\Daten\OutlookInfodeskDaten"
+                Assert.Equal("\\srv\Daten\OutlookInfodeskDaten", form.TextBox1.Text)
                 form.TextBox1.Text = "C:\Geteilte Daten\Outlook Infodesk.INI"
                 Assert.Equal("C:\Geteilte Daten\Outlook Infodesk.INI", form.TextBox1.Text)
             End Sub)

@@ -158,7 +158,11 @@ Public Class ToolsTests
                        Sub(n) If TypeOf n Is frmNewRootPathNotExists Then DirectCast(n, frmNewRootPathNotExists).CheckEditDisableNewRootPathCheck.Checked = True,
                        DialogResult.Ignore, DialogResult.Yes, DialogResult.OK, DialogResult.Yes, DialogResult.OK)
                 Assert.Equal({"2", "2"}, {r.lblMax.Text, CStr(r.ProgressBarControl1.EditValue)})
-                r.txtOldRoot.Text = "C:\Alt\"
+                ' A cancelled pick gives the buttons back.
+                Pick(Nothing)
+                Within(r, Sub() r.cmdFolderTask.PerformClick(), Function() r.cmdSelectedTasks.Enabled, Nothing, DialogResult.Yes, DialogResult.OK, DialogResult.Cancel)
+                Assert.True(r.cmdSelectedTasks.Enabled)
+                r.txtOldRoot.Text = "C:\Sonst;C:\Alt\"
                 ' The designer hides the buttons for the selected and the opened items; shown, they work.
                 r.cmdSelectedTasks.Visible = True
                 r.cmdOpenedTasks.Visible = True
@@ -166,7 +170,7 @@ Public Class ToolsTests
                 Within(r, Sub() r.cmdOpenedTasks.PerformClick(), Nothing, Nothing, DialogResult.OK)
             End Sub, Sub() Click(Start(), "DokumentenpfadÄndernToolStripMenuItem"))
         AssertMessages(1, "zwei unterschiedliche Pfade", "Rootpfad existiert nicht", "Rootpfad existiert nicht", "fortfahren", "Vorgangsordner aus", "mehrere Pfade",
-                       "erfolgreich ersetzt", "selektieren", "erfolgreich ersetzt", "erfolgreich ersetzt")
+                       "erfolgreich ersetzt", "fortfahren", "Vorgangsordner aus", "Ordner auswählen", "selektieren", "erfolgreich ersetzt", "erfolgreich ersetzt")
         Assert.True(MainForm.DisableNewRootPathCheck)
         ' The roots are matched with their last backslash: C:\Daten2 stays; items without the old root are not saved.
         Assert.Equal({"Akte D:\Neu\a.doc, C:\Daten2\b.doc", "D:\Neu\a.doc", "D:\Neu\c.pdf"}, XElement.Load(a).Elements().Select(Function(p) p.Value))
@@ -196,8 +200,18 @@ Public Class ToolsTests
                 Within(u, Sub() u.cmdFolderTask.PerformClick(), Nothing, Nothing, DialogResult.Yes, DialogResult.OK)
                 Assert.Equal({"Neu", "Meier", "Neu", "O'Neil"}, owners())
                 Within(u, Sub() u.cmdFolderTaskAll.PerformClick(), Nothing, Nothing, DialogResult.Yes, DialogResult.OK)
+                ' A pick that fails gives the buttons back.
+                Pick("\\Mailbox\Fehlt")
+                Within(u, Sub() u.cmdFolderTask.PerformClick(), Function() u.cmdFolderTaskAll.Enabled, Nothing, DialogResult.Yes, DialogResult.OK)
+                Assert.True(u.cmdFolderTaskAll.Enabled)
+                ' Closing the form while the run is at its first folder stops the run.
+                u.txtOldValue.Text = "Neu"
+                u.txtNewValue.Text = "Meier"
+                AddHandler u.LabelControlFolderPath.TextChanged, Sub() If u.LabelControlFolderPath.Text <> "" Then u.Close()
+                Within(u, Sub() u.cmdFolderTaskAll.PerformClick(), Nothing, Nothing, DialogResult.Yes)
             End Sub, Sub() Click(Start(), "VorgangsZuständigkeitEinesUsersÄndernToolStripMenuItem"))
-        AssertMessages(1, "keinen alten Benutzer", "keinen neuen Benutzernamen", "zwei unterschiedliche", "fortfahren", "fortfahren", "erfolgreich gesetzt", "fortfahren", "erfolgreich gesetzt")
+        AssertMessages(1, "keinen alten Benutzer", "keinen neuen Benutzernamen", "zwei unterschiedliche", "fortfahren", "fortfahren", "erfolgreich gesetzt", "fortfahren", "erfolgreich gesetzt",
+                       "fortfahren", "Fehlt", "fortfahren")
         Assert.Equal({"Neu", "Meier", "Neu", "Neu"}, owners())
     End Sub
 

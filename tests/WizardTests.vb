@@ -248,11 +248,25 @@ Public Class WizardTests
     <Fact>
     Public Sub CancelledOutlookFolderPickAsksToRetry()
         Directory.CreateDirectory(Path.Combine(store, "Mailbox", "Projekte"))
-        ' The user cancels Outlook's folder dialog, then picks the folder in the retry.
-        Ui.Inspect = Sub(d) Environment.SetEnvironmentVariable("OUTLOOK_PICKFOLDER", "\\Mailbox\Projekte")
-        Ui.Run(Sub() Install(Wizard(), target, pick:=True), DialogResult.Cancel, DialogResult.Yes, DialogResult.OK)
+        ' The user cancels Outlook's folder dialog and declines the retry: the wizard stays on its page.
+        ' Next again, the user cancels once more, then picks the folder in the retry.
+        Ui.Inspect = Sub(d) If Ui.Messages.Count = 4 Then Environment.SetEnvironmentVariable("OUTLOOK_PICKFOLDER", "\\Mailbox\Projekte")
+        Ui.Run(
+            Sub()
+                Dim f = Wizard()
+                f.raComplete.Checked = True
+                Click(f, [Next])
+                f.txtPath.Text = target
+                Click(f, [Next])
+                f.raFolderSelect.Checked = True
+                Click(f, [Next])
+                Assert.True(f.WizardPageInstallOL.Visible)
+                Click(f, [Next])
+                Assert.True(f.WizardPageFinish.Visible)
+            End Sub, DialogResult.Cancel, DialogResult.No, DialogResult.Cancel, DialogResult.Yes, DialogResult.OK)
         Assert.Contains("Möchten Sie den Vorgang wiederholen?", Ui.Messages(1))
-        Assert.Contains("erfolgreich kopiert", Ui.Messages(2))
+        Assert.Contains("Möchten Sie den Vorgang wiederholen?", Ui.Messages(3))
+        Assert.Contains("erfolgreich kopiert", Ui.Messages(4))
         Assert.Equal("Mailbox\Projekte\Infodesk Vorgänge", Config.Load(installed).Outlook.Vorgang.FolderPath)
     End Sub
 

@@ -46,6 +46,8 @@ Public Class Form1
             Me.oRegistry = New OLXScript.RegistryClass
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
+            ' Without the component nothing below can work.
+            End
         End Try
 
         If Me.oRegistry.Open("Software\Outlook InfoDesk", OLXScript.TriStateBoolean.triTrue, OLXScript.TriStateBoolean.triTrue) Then
@@ -161,14 +163,15 @@ Public Class Form1
 
         ' Paths containing "ini" in any letter case are left untouched, so a chosen INI file such
         ' as "Outlook Infodesk.ini" keeps its spaces. Any other text loses all spaces and doubled
-        ' backslashes, e.g. "D:\Outlook Infodesk Daten" becomes "D:\OutlookInfodeskDaten".
+        ' backslashes, e.g. "D:\Outlook Infodesk Daten" becomes "D:\OutlookInfodeskDaten"; the
+        ' leading "\\" of a network path such as "\\srv\Daten" stays.
         If InStr(LCase(Me.TextBox1.Text), "ini") > 0 Then
             Exit Sub
         End If
         ' Assigning Text here runs this handler again. The second pass finds nothing left to
         ' replace.
         Me.TextBox1.Text = Replace(Me.TextBox1.Text, " ", "")
-        Me.TextBox1.Text = Replace(Me.TextBox1.Text, "\\", "\")
+        Me.TextBox1.Text = Mid(Me.TextBox1.Text, 1, 1) & Replace(Me.TextBox1.Text, "\\", "\", 2)
 
     End Sub
 
@@ -192,10 +195,11 @@ Public Class Form1
         End If
 
         Dim strPathDataDocuments As String
-        ' Replace removes the doubled backslash when the text already ends with one.
-        strPathDataDocuments = Replace(Me.TextBox1.Text & "\Dokumente", "\\", "\")
+        ' Replace removes the doubled backslash when the text already ends with one; it starts
+        ' after the first character, so a network path keeps its leading "\\".
+        strPathDataDocuments = Mid(Me.TextBox1.Text, 1, 1) & Replace(Me.TextBox1.Text & "\Dokumente", "\\", "\", 2)
         Dim strPathDataTemplates As String
-        strPathDataTemplates = Replace(Me.TextBox1.Text & "\Vorlagen", "\\", "\")
+        strPathDataTemplates = Mid(Me.TextBox1.Text, 1, 1) & Replace(Me.TextBox1.Text & "\Vorlagen", "\\", "\", 2)
         Dim strFiles() As String
 
         'Files vom Server auf den Client kopieren
@@ -284,7 +288,7 @@ Public Class Form1
                 If Me.iInstall = Install.Server Then
                     ' For Server the text is the data folder, so the file name is added to match
                     ' the copy target above.
-                    strRegTemp = Replace(strRegTemp & "\Outlook Infodesk.ini", "\\", "\")
+                    strRegTemp = Mid(strRegTemp, 1, 1) & Replace(strRegTemp & "\Outlook Infodesk.ini", "\\", "\", 2)
                 End If
                 'Pfad der Outlook Infodesk.ini in die Registry eintragen.
                 Me.oRegistry.SetStringValue(strRegTemp, "INIFilePath")

@@ -82,6 +82,8 @@ Partial Public Class MainForm
             End If
 
             settings.Load(Me)
+            ' Without a readable configuration the settings load has ended the program.
+            If Common.OIConfig Is Nothing Then Return False
 
             ' Puts InfodeskImport.xml beside the config file, e.g. "C:\OI\Outlook Infodesk
             ' Config.xml" becomes "C:\OI\InfodeskImport.xml", also where the path has only "/".
@@ -232,6 +234,9 @@ Partial Public Class MainForm
             Return False
         Catch ex As Exception
             Common.ShowError(ex)
+            isFormOpen = False
+            Application.Exit()
+            Return False
         End Try
 
         gpTerminImport.Visible = Common.OIConfig.EnableTimeImport

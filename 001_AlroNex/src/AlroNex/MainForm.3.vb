@@ -117,6 +117,7 @@ Partial Public Class MainForm
         frmOlFolders.FoldersArrayBindingSource.DataSource = folders
         If hideArchiveColumns Then frmOlFolders.HideArchiveColumns()
         frmOlFolders.ShowDialog()
+        frmOlFolders.Dispose()
 
     End Sub
 
@@ -211,7 +212,7 @@ Partial Public Class MainForm
                 End If
             End With
         Catch ex As Exception
-            MsgBox(ex.TargetSite, MsgBoxStyle.Critical)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -565,12 +566,16 @@ Partial Public Class MainForm
     Private Sub AufrufStammdatenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AufrufStammdatenToolStripMenuItem.Click
         Try
             ' The form is reused while it exists. mdbForm_Closed drops the reference, so the next
-            ' click after closing builds a new form.
+            ' click after closing builds a new form; the closed dialog is disposed here.
             If mdbForm.IsNull Then mdbForm = New MasterDataForm
-            mdbForm.ShowDialog(Me)
+            Using dialog = mdbForm
+                dialog.ShowDialog(Me)
+            End Using
+            If mdbForm.IsNull Then Return
             If mdbForm.WindowState = FormWindowState.Minimized Then mdbForm.WindowState = FormWindowState.Normal
             mdbForm.Activate()
         Catch ex As Exception
+            Common.ShowError(ex)
         End Try
     End Sub
 

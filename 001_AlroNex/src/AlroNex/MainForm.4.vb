@@ -431,8 +431,9 @@ Partial Public Class MainForm
 
             ' The destination is emptied first, so signatures removed locally also disappear from
             ' the shared folder. Then the local signature tree is copied over.
-            DeleteSignatures()
-            CopyFiles(pathSource, pathDest)
+            ' A failure in either step has been reported there and stops the upload.
+            If Not DeleteSignatures() Then Exit Sub
+            If Not CopyFiles(pathSource, pathDest) Then Exit Sub
 
 
             MsgBox("Signaturen wurden veröffentlicht!", MsgBoxStyle.Information)
@@ -441,7 +442,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub DeleteSignatures()
+    Private Function DeleteSignatures() As Boolean
         Try
             Dim path As String
             path = txtVorlagen.Text & "\E-Mail-Vorlagen"
@@ -457,7 +458,7 @@ Partial Public Class MainForm
                     File.Delete(pathF)
                 Catch ex As Exception
                     MsgBox(ex.Message & vbNewLine & vbNewLine & "Log:" & vbNewLine & ex.ToString, MsgBoxStyle.Critical)
-                    Exit Sub
+                    Exit Function
                 End Try
             Next
 
@@ -467,16 +468,17 @@ Partial Public Class MainForm
                     Directory.Delete(pathD, True)
                 Catch ex As Exception
                     MsgBox(ex.Message & vbNewLine & vbNewLine & "Log:" & vbNewLine & ex.ToString, MsgBoxStyle.Critical)
-                    Exit Sub
+                    Exit Function
                 End Try
             Next
+            Return True
         Catch ex As Exception
             MsgBox(ex.Message & vbNewLine & vbNewLine & "Log:" & vbNewLine & ex.ToString, MsgBoxStyle.Critical)
         End Try
-    End Sub
+    End Function
 
 
-    Private Sub CopyFiles(pathSource As String, pathDest As String)
+    Private Function CopyFiles(pathSource As String, pathDest As String) As Boolean
         Try
             Dim s As String
             For Each s In Directory.GetDirectories(pathSource)
@@ -487,18 +489,19 @@ Partial Public Class MainForm
                     Directory.CreateDirectory(d)
                 End If
 
-                CopyFiles(s, d)
+                If Not CopyFiles(s, d) Then Return False
             Next s
 
             For Each pathF In Directory.GetFiles(pathSource)
                 ' Existing files of the same name are overwritten.
                 File.Copy(pathF, pathDest & "\" & Path.GetFileName(pathF), True)
             Next pathF
+            Return True
 
         Catch ex As Exception
             MsgBox(ex.Message & vbNewLine & vbNewLine & "Log:" & vbNewLine & ex.ToString, MsgBoxStyle.Critical)
         End Try
-    End Sub
+    End Function
 
 
     Private Sub txtStammdaten_TextChanged(sender As Object, e As EventArgs) Handles txtStammdaten.TextChanged
@@ -520,6 +523,8 @@ Partial Public Class MainForm
                         ' GetTempFileName returns e.g. "...\tmpA1.tmp". The counter turns this
                         ' into "...\tmpA11.xml", and the loop repeats until the name is free.
                         fi = My.Computer.FileSystem.GetTempFileName
+                        ' Only the name is used, so the empty file GetTempFileName creates goes.
+                        System.IO.File.Delete(fi)
                         fi = String.Format("{0}{1}.xml", fi.Substring(0, fi.LastIndexOf(".")), i)
                         i += 1
                     Loop Until Not System.IO.File.Exists(fi)

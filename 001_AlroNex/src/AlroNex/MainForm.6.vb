@@ -352,7 +352,7 @@ Partial Public Class MainForm
 
     Private Function AskSaveProfile() As Boolean
         If currentProfile.IsNull() Then Return False
-        Select Case MsgBox($"Möchten Sie das aktuelle Profil '{currentProfile.ProfileName}' speichern?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "ElledexImort")
+        Select Case MsgBox($"Möchten Sie das aktuelle Profil '{currentProfile.ProfileName}' speichern?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "ElledexImort")
             ' Returns True, telling the caller to abort, only when the result is Cancel. Answering
             ' No saves nothing and lets the caller continue.
             Case MsgBoxResult.Cancel

@@ -202,10 +202,11 @@ Namespace AlroNex
           'Prüfen das Sie auch eine Kundenvorwahl eingegeben haben.. 
           If IsNumeric(.txtVorwahl.Text) = False Then
             ' Non-numeric input includes an empty box. Focus switches to its tab and reports the
-            ' missing value.
+            ' missing value; other text is reported here.
             Focus(.txtVorwahl)
             If IsNumeric(.txtVorwahl.Text) = False Then
               Focus(.txtVorwahl)
+              If .txtVorwahl.Text <> "" Then MsgBox("Die Vorwahl darf nur Ziffern enthalten! ", MsgBoxStyle.Information)
               Return False
             End If
           End If

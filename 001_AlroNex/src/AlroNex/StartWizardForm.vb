@@ -37,9 +37,10 @@ Public Class StartWizardForm
                         "Um Outlook Infodesk wieder zu aktivieren, gehen Sie über Start -> Programme -> " &
                         "Outlook Infodesk -> Benutzer-Einstellungen.", vbYesNo, vbQuestion, MessageBoxDefaultButton.Button2)
                     If result = DialogResult.Yes Then
-                        Dim optout As RegistryKey = My.Computer.Registry.CurrentUser.
+                        Using optout As RegistryKey = My.Computer.Registry.CurrentUser.
                             CreateSubKey("Software\Outlook Infodesk")
-                        optout.SetValue("OIDeactivate", True)
+                            optout.SetValue("OIDeactivate", True)
+                        End Using
                     End If
                 End If
             End Using
@@ -104,11 +105,11 @@ Public Class StartWizardForm
         End If
 
         ' flagFinish is set only after InstallOL has saved the config, so the Outlook folders are
-        ' not created a second time.
+        ' not created a second time, and the wizard moves to the last page only then.
         If Not flagFinish AndAlso e.PrevPage Is WizardPageInstallOL AndAlso e.Direction = Direction.Forward Then
             e.Page = e.PrevPage
             InstallOL()
-            e.Page = WizardPageFinish
+            If flagFinish Then e.Page = WizardPageFinish
         End If
     End Sub
 
@@ -126,12 +127,14 @@ Public Class StartWizardForm
             If raFolderSelect.Checked Then
                 Dim OLCommonFolder As Outlook.Folder = Common.OutlookInstance.Session.PickFolder
                 ' A cancelled dialog (Nothing) or an empty FolderPath counts as no folder chosen.
-                ' Choosing to retry re-enters InstallOL recursively.
+                ' Choosing to retry re-enters InstallOL recursively, which saves on its own; either
+                ' way nothing more is saved here.
                 If OLCommonFolder Is Nothing OrElse OLCommonFolder.FolderPath = "" Then
                     Me.Select()
                     If ShowMsgBox(Me, "Sie müssen einen Outlook Ordner auswählen, damit die Outlook Infodesk-Ordner kopiert werden können! Möchten Sie den Vorgang wiederholen?", vbYesNo, vbQuestion) = vbYes Then
                         InstallOL()
                     End If
+                    Return
                 Else
                     Dim ol As Outlook.Folder = OLCommonFolder.Folders.Add("Infodesk Adressen", Outlook.OlDefaultFolders.olFolderContacts)
                     ' Replace drops every double backslash, e.g. "\\Store\Infodesk Adressen"

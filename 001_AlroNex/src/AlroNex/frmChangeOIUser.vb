@@ -105,11 +105,15 @@ Public Class frmChangeOIUser
                                              ' lookup.
                                              Dim storeID As String = folder.StoreID
                                              Try
+                                                 ' Closing the form cancels the run before the next
+                                                 ' folder or entry touches it.
+                                                 If oiUserChanger.CancellationPending Then e.Cancel = True : Return
                                                  ' Resets the bar to zero with this folder's match
                                                  ' count as maximum, so in the all-folders run the
                                                  ' bar restarts for each folder.
                                                  SetProgressBar(folder.GetCount(filter))
                                                  For Each entryID As String In folder.GetEntryIDs(filter)
+                                                     If oiUserChanger.CancellationPending Then e.Cancel = True : Exit For
                                                      Try
                                                          mail = session.GetMessageFromID(entryID, storeID)
                                                          mail(propZustaendig) = newValue
@@ -156,6 +160,7 @@ Public Class frmChangeOIUser
                 For Each taskFolderConfig As OLFolderConfig In folderConfigs
                     ' release last folder to avoid memory leaks
                     folder.ReleaseCom()
+                    If oiUserChanger.CancellationPending Then e.Cancel = True : Exit For
 
                     Me.RunInUIThread(Sub()
                                          Me.LabelControlFolderPath.Text = taskFolderConfig.FolderPath
@@ -205,8 +210,9 @@ Public Class frmChangeOIUser
             Common.InitializeMAPISession(0)
             ActivateForm()
 
-            ' Must be set before the run starts, otherwise ReportProgress throws.
+            ' Must be set before the run starts, otherwise ReportProgress and CancelAsync throw.
             oiUserChanger.WorkerReportsProgress = True
+            oiUserChanger.WorkerSupportsCancellation = True
 
             '** Hole Ordner über Dialog
             If Not all Then
@@ -227,6 +233,8 @@ Public Class frmChangeOIUser
 
         Catch ex As Exception
             Common.ShowError(ex, True, "")
+            ' The run did not start, so nothing else enables the buttons again.
+            EnableBtn(True)
         End Try
 
     End Sub
@@ -287,7 +295,8 @@ Public Class frmChangeOIUser
 
     Private Sub frmChangeOIUser_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' Any exception from CancelAsync is swallowed so closing the form proceeds.
+            ' A running worker stops before its next folder or entry. Any exception from
+            ' CancelAsync is swallowed so closing the form proceeds.
             Me.oiUserChanger.CancelAsync()
         Catch : End Try
     End Sub

@@ -93,12 +93,13 @@ Public Class frmChangeRootPath
                     Me.filePathChanger.Start(folderOL, Me.CheckPath(Me.txtOldRoot.Text), Me.CheckPath(Me.txtNewRoot.Text))
                 End If
                 MsgBox(String.Format("Der Rootpfad wurde erfolgreich ersetzt!{0}{0}Bitte ergänzen Sie den neuen Pfad in der Konfiguration!", vbNewLine), MsgBoxStyle.Information)
-                ' Only the selection and opened-item buttons are toggled. cmdFolderTask stays
-                ' enabled.
-                EnableBtn(True)
             End If
         Catch ex As Exception
             ShowError(ex, True, "")
+        Finally
+            ' Only the selection and opened-item buttons are toggled, also after a cancelled pick
+            ' or an error. cmdFolderTask stays enabled.
+            EnableBtn(True)
         End Try
     End Sub
     ''' <summary>
@@ -141,6 +142,7 @@ Public Class frmChangeRootPath
         Catch ex As Exception
             ShowError(ex, True, "")
         Finally
+            ReleaseComObject(explorer)
             ReleaseComObject(outlookNamespace)
             ReleaseComObject(outlookApp)
         End Try
@@ -172,6 +174,7 @@ Public Class frmChangeRootPath
         Catch ex As Exception
             ShowError(ex, True, "")
         Finally
+            ReleaseComObject(explorer)
             ReleaseComObject(outlookNamespace)
             ReleaseComObject(outlookApp)
         End Try
@@ -240,28 +243,31 @@ Public Class frmChangeRootPath
             ' before use.
             oldBodyBackup = uProps.Find("BodyBackup")
             oldVorgangAttachments = uProps.Find("VorgangAttachments")
-            Dim oldRootPath As String = CheckPath(Me.txtOldRoot.Text)
             Dim newRootPath As String = CheckPath(Me.txtNewRoot.Text)
             Dim itemSave As Boolean = False
-            Dim txt As String = item.Body
-            If txt.Contains(oldRootPath) Then
-                item.Body = txt.Replace(oldRootPath, newRootPath)
-                itemSave = True
-            End If
-            If oldBodyBackup IsNot Nothing Then
-                txt = oldBodyBackup.Value
+            ' Several old roots may be separated by semicolons; each one is trimmed and replaced.
+            For Each oldRoot As String In Me.txtOldRoot.Text.Split(";")
+                Dim oldRootPath As String = CheckPath(oldRoot.Trim)
+                Dim txt As String = item.Body
                 If txt.Contains(oldRootPath) Then
-                    oldBodyBackup.Value = txt.Replace(oldRootPath, newRootPath)
+                    item.Body = txt.Replace(oldRootPath, newRootPath)
                     itemSave = True
                 End If
-            End If
-            If oldVorgangAttachments IsNot Nothing Then
-                txt = oldVorgangAttachments.Value
-                If txt.Contains(oldRootPath) Then
-                    oldVorgangAttachments.Value = txt.Replace(oldRootPath, newRootPath)
-                    itemSave = True
+                If oldBodyBackup IsNot Nothing Then
+                    txt = oldBodyBackup.Value
+                    If txt.Contains(oldRootPath) Then
+                        oldBodyBackup.Value = txt.Replace(oldRootPath, newRootPath)
+                        itemSave = True
+                    End If
                 End If
-            End If
+                If oldVorgangAttachments IsNot Nothing Then
+                    txt = oldVorgangAttachments.Value
+                    If txt.Contains(oldRootPath) Then
+                        oldVorgangAttachments.Value = txt.Replace(oldRootPath, newRootPath)
+                        itemSave = True
+                    End If
+                End If
+            Next
             If itemSave Then item.Save()
             ' Unchanged items advance the bar too, so it reaches its maximum even when nothing is
             ' replaced. If an exception is thrown, this step is skipped.

@@ -29,6 +29,8 @@ Module Module1
 
         Dim i As Short
         Dim arr_tmp() As Object
+        ' Set while the defaults are appended and the form is loaded again, so that happens once.
+        Static reloading As Boolean
         Try
             With frm_setup.DefInstance
                 .txt_Lizensname.Text = oIniFile.GetValue("Lizenz", "Lizenzname")
@@ -167,11 +169,16 @@ Module Module1
 
         Catch exp As Exception
             ' Any error while reading lands here. The defaults are appended to the file and the
-            ' form is loaded again.
-            MsgBox("Outlook Infodesk." & exp.Message & vbCrLf & vbCrLf & _
-                    "Es wurde eine neue INI-Datei unter " & vbCrLf & oIniFile.FilePath & " angelegt!", MsgBoxStyle.Information, MSG_TITEL)
-            OI_INI_create()
-            LoadSetup()
+            ' form is loaded again, once: the appended keys come after those already there, so a
+            ' value that failed is read again and the second load keeps what it got.
+            If Not reloading Then
+                MsgBox("Outlook Infodesk." & exp.Message & vbCrLf & vbCrLf & _
+                        "Es wurde eine neue INI-Datei unter " & vbCrLf & oIniFile.FilePath & " angelegt!", MsgBoxStyle.Information, MSG_TITEL)
+                reloading = True
+                OI_INI_create()
+                LoadSetup()
+                reloading = False
+            End If
         End Try
 
         ' Runs after loading only to warn the user early. Its result is ignored here.
@@ -605,13 +612,12 @@ Module Module1
         strFiles = System.IO.Directory.GetFiles(strFolder)
         For Each strFile As String In strFiles
             strFileExt = strFile
-            ' The extension is the text after the last dot, in lower case. For example,
-            ' "Brief.DOCX" gives "docx", which is not in the default list, so "|*.docx" is
-            ' appended. A file without a dot yields its whole path.
-            strFileExt = LCase(Microsoft.VisualBasic.Right(strFileExt, Len(strFileExt) - InStrRev(strFileExt, ".", , Microsoft.VisualBasic.CompareMethod.Binary)))
-            ' InStr matches any substring. An extension contained in the list, such as "do" inside
-            ' "*.dot", is not added.
-            If InStr(strTemplates, strFileExt) = 0 Then strTemplates = strTemplates & "|*." & strFileExt
+            ' The extension is the text after the last dot of the file name, in lower case. For
+            ' example, "Brief.DOCX" gives "docx", which is not in the default list, so "|*.docx" is
+            ' appended. A file without a dot has none and adds nothing.
+            strFileExt = LCase(Mid(System.IO.Path.GetExtension(strFileExt), 2))
+            ' Whole patterns are compared, so "doc" is added although the list holds "*.docx".
+            If strFileExt <> "" AndAlso InStr(strTemplates & "|", "*." & strFileExt & "|") = 0 Then strTemplates = strTemplates & "|*." & strFileExt
         Next strFile
 
         oIniFile.SetValue("Dokumentenvorlagen", "Templates", strTemplates)

@@ -69,7 +69,8 @@ Partial Friend Class frm_folderTree
     End Sub
     Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
         ' The title set by LoadTreeView picks the target field. Any other title writes nothing,
-        ' but the form still closes.
+        ' but the form still closes. With no folder selected yet, the form stays open.
+        If tvwRoot.SelectedNode Is Nothing Then Exit Sub
         Select Case Me.Text
 
             Case "Outlook Infodesk Adressen"
