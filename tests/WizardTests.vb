@@ -45,12 +45,17 @@ Public Class WizardTests
         Ui.Pump()
     End Sub
 
-    ''' <summary>Neu-Installation into path, then the Outlook page with the default folders: up to the last page.</summary>
-    Private Shared Sub Install(f As StartWizardForm, path As String, Optional pick As Boolean = False)
+    ''' <summary>Neu-Installation into path: the data are unpacked there (or an existing configuration is taken).</summary>
+    Private Shared Sub Unpack(f As StartWizardForm, path As String)
         f.raComplete.Checked = True
         Click(f, [Next])
         f.txtPath.Text = path
         Click(f, [Next])
+    End Sub
+
+    ''' <summary>Neu-Installation into path, then the Outlook page with the default folders: up to the last page.</summary>
+    Private Shared Sub Install(f As StartWizardForm, path As String, Optional pick As Boolean = False)
+        Unpack(f, path)
         If pick Then f.raFolderSelect.Checked = True Else f.raPST.Checked = True
         Click(f, [Next])
         Assert.True(f.WizardPageFinish.Visible)
@@ -254,10 +259,7 @@ Public Class WizardTests
         Ui.Run(
             Sub()
                 Dim f = Wizard()
-                f.raComplete.Checked = True
-                Click(f, [Next])
-                f.txtPath.Text = target
-                Click(f, [Next])
+                Unpack(f, target)
                 f.raFolderSelect.Checked = True
                 Click(f, [Next])
                 Assert.True(f.WizardPageInstallOL.Visible)
@@ -283,10 +285,7 @@ Public Class WizardTests
         Ui.Run(
             Sub()
                 Dim f = Wizard()
-                f.raComplete.Checked = True
-                Click(f, [Next])
-                f.txtPath.Text = existing
-                Click(f, [Next])
+                Unpack(f, existing)
                 Assert.True(f.IsDisposed)
             End Sub)
         Assert.Equal(Path.Combine(existing, "Outlook Infodesk Config.xml"), Value("OIConfigPathV9"))
