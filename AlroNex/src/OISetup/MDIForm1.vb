@@ -50,17 +50,17 @@ Partial Friend Class MDIForm1
 		
 		' A Short holds True as -1. Any non-zero value keeps the form open.
 		Dim Cancel As Short = eventArgs.Cancel
-		Dim Success As MsgBoxResult
+		Dim Answer As MsgBoxResult
 		
-		Success = MsgBox("Setup speichern?", MsgBoxStyle.Question Or MsgBoxStyle.YesNoCancel, "Outlook AlroNex")
+		Answer = MsgBox("Setup speichern?", MsgBoxStyle.Question Or MsgBoxStyle.YesNoCancel, "Outlook AlroNex")
 		
-		If Success = MsgBoxResult.Yes Then
+		If Answer = MsgBoxResult.Yes Then
 			' The result of SaveSetup decides whether closing goes on.
 			Cancel = SaveSetup
-		ElseIf Success = MsgBoxResult.No Then 
+		ElseIf Answer = MsgBoxResult.No Then 
 			' For No, Cancel keeps the value the event came in with: the main window closes unsaved,
 			' and that ends the program.
-		ElseIf Success = MsgBoxResult.Cancel Then 
+		ElseIf Answer = MsgBoxResult.Cancel Then 
 			Cancel = True
 		End If
 		

@@ -70,7 +70,7 @@ Module Module1
                 ' escapes the third-level empty check in SaveSetup.
                 For i = 1 To 6
                     CheckBoxSetValue(.Check_index(i), oIniFile.GetValue("Speicherort", "Index" & i))
-                    If .Check_index(i).CheckState = 0 Then
+                    If .Check_index(i).CheckState = System.Windows.Forms.CheckState.Unchecked Then
                         .txt_FeldbezeichnerVorgang(i).Enabled = False
                         .txt_FeldbezeichnerVorgang(i).BackColor = Drawing.SystemColors.GrayText
                     End If
@@ -105,11 +105,11 @@ Module Module1
                     ' other number, such as the 0 written for "unchecked", leaves both controls as
                     ' they were.
                     If IsNumeric(oIniFile.GetValue("SteuerungVorgang", "IndexistFirmenname")) = False Then
-                        .Check_IndexistFirmenname.CheckState = 0
+                        .Check_IndexistFirmenname.CheckState = System.Windows.Forms.CheckState.Unchecked
                         Exit For
                     Else
                         If CDbl(oIniFile.GetValue("SteuerungVorgang", "IndexistFirmenname")) = i Then
-                            .Check_IndexistFirmenname.CheckState = 1
+                            .Check_IndexistFirmenname.CheckState = System.Windows.Forms.CheckState.Checked
                             .numUDIndexistFirmenname.Value = i
                         End If
                     End If
@@ -305,7 +305,7 @@ Module Module1
                     Next i
 
                     '- SteuerungVorgang ---------------------------------------------------------------------
-                    If .Check_IndexistFirmenname.CheckState = 1 Then
+                    If .Check_IndexistFirmenname.CheckState = System.Windows.Forms.CheckState.Checked Then
                         ' Writing "0" when unchecked keeps the key numeric but outside 1 to 6, so
                         ' LoadSetup leaves the checkbox untouched on the next load.
                         oIniFile.SetValue("SteuerungVorgang", "IndexistFirmenname", .numUDIndexistFirmenname.Value)
@@ -611,11 +611,10 @@ Module Module1
 
         strFiles = System.IO.Directory.GetFiles(strFolder)
         For Each strFile As String In strFiles
-            strFileExt = strFile
             ' The extension is the text after the last dot of the file name, in lower case. For
             ' example, "Brief.DOCX" gives "docx", which is not in the default list, so "|*.docx" is
             ' appended. A file without a dot has none and adds nothing.
-            strFileExt = LCase(Mid(System.IO.Path.GetExtension(strFileExt), 2))
+            strFileExt = LCase(Mid(System.IO.Path.GetExtension(strFile), 2))
             ' Whole patterns are compared, so "doc" is added although the list holds "*.docx".
             If strFileExt <> "" AndAlso InStr(strTemplates & "|", "*." & strFileExt & "|") = 0 Then strTemplates = strTemplates & "|*." & strFileExt
         Next strFile

@@ -95,10 +95,10 @@ Partial Friend Class frm_folderTree
             e.Node.Nodes.Clear()
             ' Walks down from the store by name. Node texts must equal the Outlook folder names,
             ' and the split relies on the TreeView's default backslash path separator.
-            Dim a() As Object = Split(e.Node.FullPath.ToString, "\")
-            folder = ns.Folders.Item(a(0))
-            For i = 1 To a.GetUpperBound(0)
-                folder = folder.Folders.Item(a(i))
+            Dim folderNames() As Object = Split(e.Node.FullPath, "\")
+            folder = ns.Folders.Item(folderNames(0))
+            For i = 1 To folderNames.GetUpperBound(0)
+                folder = folder.Folders.Item(folderNames(i))
             Next
             AddFolders(e.Node, folder)
         Catch ex As Exception

@@ -58,7 +58,7 @@ Partial Friend Class frm_setup
             .FilterIndex = 1
             tmp = .ShowDialog
             If tmp = System.Windows.Forms.DialogResult.OK Then
-                txt_ConnectionString.Text = .FileName.ToString
+                txt_ConnectionString.Text = .FileName
             End If
         End With
 	End Sub
@@ -68,29 +68,23 @@ Partial Friend Class frm_setup
 	End Sub
 	
     Private Sub cmd_vorlagen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_vorlagen.Click
-        Dim tmp As System.Windows.Forms.DialogResult
-
         ' Both folder buttons share this dialog, so each sets its own description before showing
         ' it.
         With FolderBrowserDialog1
             .Description = "Hier wird der Pfad der von Outlook Infodesk benutzten Dokumentenvorlagen festgelegt, z.B. 'C:\OutlookInfodesk\Vorlagen'"
             .ShowNewFolderButton = False
-            tmp = .ShowDialog
-            If tmp = System.Windows.Forms.DialogResult.OK Then
-                txt_TemplatePath.Text = .SelectedPath.ToString
+            If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                txt_TemplatePath.Text = .SelectedPath
             End If
         End With
 	End Sub
 	
     Private Sub cmd_dokumente_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_dokumente.Click
-        Dim tmp As System.Windows.Forms.DialogResult
-
         With FolderBrowserDialog1
             .Description = "Hier wird der Pfad der in Outlook Infodesk erzeugten Dokumente festgelegt, z.B. 'C:\OutlookInfodesk\Dokumente'"
             .ShowNewFolderButton = False
-            tmp = .ShowDialog
-            If tmp = System.Windows.Forms.DialogResult.OK Then
-                txt_Root_Dokumente.Text = .SelectedPath.ToString
+            If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                txt_Root_Dokumente.Text = .SelectedPath
             End If
         End With
     End Sub
