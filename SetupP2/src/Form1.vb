@@ -18,7 +18,7 @@ Public Class Form1
     End Sub
 
     Private folder As Directory
-    Private flag As Boolean = True
+    Private flagFirstActivation As Boolean = True
     ''' <summary>
     ''' Set when the INI is answered as shared. It controls the INI copy and the registry rewrite in
     ''' Button2.
@@ -88,8 +88,8 @@ Public Class Form1
     Private Sub Form1_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         ' Activated fires every time the form regains focus. The flag limits the questions to the
         ' first activation.
-        If Me.flag Then
-            Me.flag = False
+        If Me.flagFirstActivation Then
+            Me.flagFirstActivation = False
             If Me.iInstall <> Install.Laptop Then
                 Me.Hide()
                 Dim vbmResult As MsgBoxResult
@@ -135,25 +135,21 @@ Public Class Form1
         ' Server and Laptop choose a folder for the data. A Client chooses the INI file.
         If Me.iInstall = Form1.Install.Server Or Me.iInstall = Form1.Install.Laptop Then
             Me.fbd.Description = "Bitte wählen Sie ein Laufwerk für die Outlook Infodesk Daten!"
-            Dim dlgResult As DialogResult
-            dlgResult = Me.fbd.ShowDialog()
-            If dlgResult = System.Windows.Forms.DialogResult.OK Then
+            If Me.fbd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 ' SelectedPath of a drive root ends in a backslash, so "D:\" gives
                 ' "D:\\OutlookInfodeskDaten". TextChanged collapses that to
                 ' "D:\OutlookInfodeskDaten". A subfolder such as "D:\Data" gives
                 ' "D:\Data\OutlookInfodeskDaten".
-                Me.TextBox1.Text = Me.fbd.SelectedPath.ToString & Form1.OUTLOOK_INFODESK_DATEN
+                Me.TextBox1.Text = Me.fbd.SelectedPath & Form1.OUTLOOK_INFODESK_DATEN
             End If
         End If
         If Me.iInstall = Form1.Install.Client Then
-            Dim dlgResult As DialogResult
             With ofd
                 .Title = "Bitte wählen Sie die 'Outlook InfoDesk.ini' aus!"
                 .Filter = "*.ini|*.ini|Alle Dateien *.*|*.*"
                 .FilterIndex = 1
-                dlgResult = .ShowDialog()
-                If dlgResult = System.Windows.Forms.DialogResult.OK Then
-                    Me.TextBox1.Text = .FileName.ToString
+                If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                    Me.TextBox1.Text = .FileName
                 End If
             End With
         End If
@@ -181,16 +177,16 @@ Public Class Form1
     ''' values written before it.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim b As MsgBoxResult
-        Dim s As String
+        Dim vbmResult As MsgBoxResult
+        Dim strPrompt As String
         If Me.iInstall = Form1.Install.Server Or Me.iInstall = Form1.Install.Laptop Then
-            s = "Der angegebene Pfad für die Outlook Infodesk Daten ist "
+            strPrompt = "Der angegebene Pfad für die Outlook Infodesk Daten ist "
         End If
         If Me.iInstall = Form1.Install.Client Then
-            s = "Der angegebene Pfad für die 'Outlook Infodesk.ini' ist "
+            strPrompt = "Der angegebene Pfad für die 'Outlook Infodesk.ini' ist "
         End If
-        b = MsgBox(s & vbCrLf & vbCrLf & Me.TextBox1.Text & vbCrLf & vbCrLf & "Sind diese Angaben korrekt?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Form1.OUTLOOK_INFODESK_SETUP)
-        If b = MsgBoxResult.No Then
+        vbmResult = MsgBox(strPrompt & vbCrLf & vbCrLf & Me.TextBox1.Text & vbCrLf & vbCrLf & "Sind diese Angaben korrekt?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Form1.OUTLOOK_INFODESK_SETUP)
+        If vbmResult = MsgBoxResult.No Then
             Exit Sub
         End If
 
@@ -221,11 +217,11 @@ Public Class Form1
                     ' An existing pst marks an earlier installation. No returns to the form so
                     ' another folder can be chosen, and Yes closes the form.
                     If System.IO.File.Exists(Me.TextBox1.Text & "\Outlook Infodesk.pst") Then
-                        b = MsgBox("In dem angegebenen Ordner " & Me.TextBox1.Text & " befinden sich bereits Daten von Outlook Infodesk. Falls Sie Outlook Infodesk updaten wollen, beenden Sie jetzt das Setup, deinstallieren Sie Outlook Infodesk und wählen Sie beim erneuten Starten des Setups die Client-Installation aus." & vbCrLf & vbCrLf & _
+                        vbmResult = MsgBox("In dem angegebenen Ordner " & Me.TextBox1.Text & " befinden sich bereits Daten von Outlook Infodesk. Falls Sie Outlook Infodesk updaten wollen, beenden Sie jetzt das Setup, deinstallieren Sie Outlook Infodesk und wählen Sie beim erneuten Starten des Setups die Client-Installation aus." & vbCrLf & vbCrLf & _
                         "Andernfalls wählen Sie für die Installation der Outlook Infodesk Daten einen anderen Ordner aus." & vbCrLf & vbCrLf & _
                         "Wollen Sie das Setup jetzt beenden?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Information, Form1.OUTLOOK_INFODESK_SETUP)
-                        If b = MsgBoxResult.No Then Exit Sub
-                        If b = MsgBoxResult.Yes Then Me.Dispose(True) : Exit Sub
+                        If vbmResult = MsgBoxResult.No Then Exit Sub
+                        If vbmResult = MsgBoxResult.Yes Then Me.Dispose(True) : Exit Sub
                     End If
                 End If
 
@@ -253,7 +249,7 @@ Public Class Form1
 
             Catch ioe
                 'kopiervorgang abgebrochen
-                MsgBox(ioe.Message().ToString & vbCr & vbCr & "Fehler beim Kopieren der Outlook Infodesk Daten!", MsgBoxStyle.Critical)
+                MsgBox(ioe.Message() & vbCr & vbCr & "Fehler beim Kopieren der Outlook Infodesk Daten!", MsgBoxStyle.Critical)
                 ' Files copied before the error stay in the target folder.
                 Exit Sub
             Catch aexe
