@@ -23,7 +23,7 @@ Public Class OIScript
     Private strLizenzMonat, strLizenzJahr, eigene_Fehler_Nummer, eigener_Fehler_Text As String
     Private strPathFehlerLog As String
     Private strVorwahl, strVorwahlLand As String
-    Private bKlammernVorwahl, flag As Boolean
+    Private bKlammernVorwahl, bVorwahlGeaendert As Boolean
     Private Enum OIModule
         NoModule = 64
         Module1 = 32
@@ -101,14 +101,14 @@ Public Class OIScript
 #Region "Format Telefon(Fax)Nummer"
     Public WriteOnly Property Vorwahl() As String
         Set(ByVal Value As String)
-            flag = True
+            bVorwahlGeaendert = True
             strVorwahl = ""
             strVorwahl = Value
         End Set
     End Property
     Public WriteOnly Property VorwahlLand() As String
         Set(ByVal Value As String)
-            flag = True
+            bVorwahlGeaendert = True
             strVorwahlLand = ""
             strVorwahlLand = Value
         End Set
@@ -324,7 +324,7 @@ Public Class OIScript
     '  Number - String der Nummer im unformatierten Zustand übergibt.
     '########################################################################
     Public Function Format_Nr(ByVal Number As String) As String
-        If flag = True Then
+        If bVorwahlGeaendert = True Then
             If Mid(strVorwahl, 1, 1) = "0" Then
                 strVorwahl = Replace(strVorwahl, "0", "", 1, 1)
             End If
@@ -334,7 +334,7 @@ Public Class OIScript
             If strVorwahl <> "" And bKlammernVorwahl = False Then
                 strVorwahl = strVorwahlLand & " " & strVorwahl
             End If
-            flag = False
+            bVorwahlGeaendert = False
         End If
         If InStr(1, Number, " ") > 0 And InStr(5, Number, " ") > 0 And Mid(Number, 1, 1) = "+" Or Trim(Number) = "" Then
             Format_Nr = Number
@@ -347,16 +347,16 @@ Public Class OIScript
                 Number = Trim(Number)
                 If Not IsNumeric(Replace(Mid(Number, 2), " ", "")) Then
                     MsgBox("Bitte geben Sie eine Telefon(Fax)nummer ein! Trennen Sie die strVorwahl " & vbCrLf & _
-                    "und die Telefon(Fax)nummer mit einem Leerzeichen! " & Chr(13) & vbCrLf & "z.B.: 030 123456", 48, "Outlook Infodesk")
+                    "und die Telefon(Fax)nummer mit einem Leerzeichen! " & Chr(13) & vbCrLf & "z.B.: 030 123456", MsgBoxStyle.Exclamation, "Outlook Infodesk")
                     Exit Function
                 ElseIf InStr(Number, " ") = 0 And Mid(Number, 1, 1) = "+" Then
                     MsgBox("Bitte geben Sie eine Telefon(Fax)nummer ein! Trennen Sie die strVorwahl " & vbCrLf & _
-                        "und die Telefon(Fax)nummer mit einem Leerzeichen! " & Chr(13) & vbCrLf & "z.B.: 030 123456", 48, "Outlook Infodesk")
+                        "und die Telefon(Fax)nummer mit einem Leerzeichen! " & Chr(13) & vbCrLf & "z.B.: 030 123456", MsgBoxStyle.Exclamation, "Outlook Infodesk")
                     Format_Nr = Number
                     Exit Function
                 ElseIf InStr(Number, " ") = 0 And Mid(Number, 1, 1) = 0 Then
                     MsgBox("Bitte geben Sie eine Telefon(Fax)nummer ein! Trennen Sie die strVorwahl " & vbCrLf & _
-                        "und die Telefon(Fax)nummer mit einem Leerzeichen! " & Chr(13) & vbCrLf & "z.B.: 030 123456", 48, "Outlook Infodesk")
+                        "und die Telefon(Fax)nummer mit einem Leerzeichen! " & Chr(13) & vbCrLf & "z.B.: 030 123456", MsgBoxStyle.Exclamation, "Outlook Infodesk")
                     Format_Nr = Number
                     Exit Function
                 End If
