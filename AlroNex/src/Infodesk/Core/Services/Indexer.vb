@@ -21,19 +21,19 @@ Namespace Infodesk.Core
     ''' came back. Returns True on success.
     ''' </summary>
     Public Shared Function CheckSQLConnectionString(connectionString As String) As Boolean
-      Dim cursor As Cursor = Cursor.Current
+      Dim previousCursor As Cursor = Cursor.Current
       Try
         Cursor.Current = Cursors.WaitCursor
         Using connection As New SqlConnection(connectionString)
           connection.Open()
           Dim server As String = connection.DataSource
           connection.Close()
-          Cursor.Current = cursor
+          Cursor.Current = previousCursor
           ShowMsgBox($"Die Verbindung zum SQL Server '{server}' wurde erfolgreich hergestellt.", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Using
         Return True
       Catch ex As Exception
-        Cursor.Current = cursor
+        Cursor.Current = previousCursor
         ShowMsgBox($"Die Verbindung zum SQL Server konnte nicht hergestellt werden.{vbNewLine}{vbNewLine}{ex.Message}", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Return False
       End Try
