@@ -472,10 +472,8 @@ Public Class StartWizardForm
     Private Sub RestartOutlook()
         Try
             If My.Application.Info.Title = "Infodesk.OI.Install" Then
-                Dim processes() As Process = Process.GetProcessesByName("Outlook")
-                If processes.Any(Function(proc) Process.GetCurrentProcess().SessionId = proc.SessionId) Then
-                    Dim answer = ShowMsgBox(Me, "Um die Installation abzuschließen muss Outlook neu gestartet werden! Möchten Sie Outlook jetzt neu starten?", vbYesNo, vbQuestion)
-                    If answer = DialogResult.Yes Then
+                If Process.GetProcessesByName("Outlook").Any(Function(proc) Process.GetCurrentProcess().SessionId = proc.SessionId) Then
+                    If ShowMsgBox(Me, "Um die Installation abzuschließen muss Outlook neu gestartet werden! Möchten Sie Outlook jetzt neu starten?", vbYesNo, vbQuestion) = DialogResult.Yes Then
                         ' The form is hidden first so it does not stay visible while Outlook is
                         ' shut down.
                         Me.Hide()
@@ -485,8 +483,7 @@ Public Class StartWizardForm
                         ' force-killed with its child processes, with 1 more second to let go
                         ' before the restart.
                         Threading.Thread.Sleep(2000)
-                        Dim outlooks() As Process = Process.GetProcessesByName("Outlook")
-                        If outlooks.Any(Function(proc) Process.GetCurrentProcess().SessionId = proc.SessionId) Then
+                        If Process.GetProcessesByName("Outlook").Any(Function(proc) Process.GetCurrentProcess().SessionId = proc.SessionId) Then
                             Process.Start(New ProcessStartInfo("taskkill", "/F /T /IM Outlook.exe") With {.UseShellExecute = False, .CreateNoWindow = True})
                             Threading.Thread.Sleep(1000)
                         End If

@@ -155,9 +155,7 @@ Public Class frmChangeOIUser
                 folder = session.GetFolderFromPath(folderPath)
                 progress()
             Else
-                Dim folderConfigs As IEnumerable(Of OLFolderConfig) = Common.OIConfig.Outlook.GetTaskFolders()
-
-                For Each taskFolderConfig As OLFolderConfig In folderConfigs
+                For Each taskFolderConfig As OLFolderConfig In Common.OIConfig.Outlook.GetTaskFolders()
                     ' release last folder to avoid memory leaks
                     folder.ReleaseCom()
                     If oiUserChanger.CancellationPending Then e.Cancel = True : Exit For
@@ -279,7 +277,7 @@ Public Class frmChangeOIUser
         Return True
     End Function
 
-    Private Sub rc_MessageSaved(ByVal sender As Object, ByVal e As EventArgs) Handles oiUserChanger.ProgressChanged
+    Private Sub oiUserChanger_ProgressChanged(ByVal sender As Object, ByVal e As EventArgs) Handles oiUserChanger.ProgressChanged
         PerformStep()
     End Sub
 

@@ -18,7 +18,7 @@ Public Class frmChangeRootPath
     ''' <summary>
     ''' May be raised on the worker thread, so PerformStep marshals to the UI thread.
     ''' </summary>
-    Private Sub rc_MessageSaved(sender As Object, e As EventArgs) Handles filePathChanger.MessageSaved
+    Private Sub filePathChanger_MessageSaved(sender As Object, e As EventArgs) Handles filePathChanger.MessageSaved
         PerformStep()
     End Sub
 
