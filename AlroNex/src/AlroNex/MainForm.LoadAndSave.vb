@@ -436,8 +436,7 @@ Partial Public Class MainForm
             End If
 
             If folderConfig.IsNull Then
-                Dim x = New Config.OutlookConfig.OLFolderConfig
-                folderConfig = x
+                folderConfig = New Config.OutlookConfig.OLFolderConfig
             End If
 
 

@@ -104,8 +104,7 @@ Partial Public Class MainForm
         ' These captions must match the strings in
         ' CboDecryptedEMailSaveOptions_SelectedIndexChanged exactly. Otherwise a selection is not
         ' mapped back to the setting.
-        Dim selectedMode As Config.DocumentConfig.SaveFormatDecryptedMessage = Infodesk.Core.Common.OIConfig.Documents.SaveFormatDecryptedMSG
-        Select Case selectedMode
+        Select Case Infodesk.Core.Common.OIConfig.Documents.SaveFormatDecryptedMSG
             Case Infodesk.Core.Configuration.Config.DocumentConfig.SaveFormatDecryptedMessage.Ask
                 CboDecryptedEMailSaveOptions.Text = "Nachfragen"
             Case Infodesk.Core.Configuration.Config.DocumentConfig.SaveFormatDecryptedMessage.Decrypted
@@ -118,8 +117,7 @@ Partial Public Class MainForm
     Private Sub InitCboPdfConvertDocType()
         ' These captions must match the strings in cbolblPdfConvertDocType_SelectedIndexChanged
         ' exactly.
-        Dim decMode As Config.DocumentConfig.DocPDFConvertTyp = Infodesk.Core.Common.OIConfig.Documents.DocPDFConvert
-        Select Case decMode
+        Select Case Infodesk.Core.Common.OIConfig.Documents.DocPDFConvert
             Case Infodesk.Core.Configuration.Config.DocumentConfig.DocPDFConvertTyp.Alternative_Convertion_Files
                 cboPdfConvertDocType.Text = "Alternative Konvertierung"
             Case Infodesk.Core.Configuration.Config.DocumentConfig.DocPDFConvertTyp.Office
@@ -370,8 +368,7 @@ Partial Public Class MainForm
     Private Sub ReadOLItemProperties()
         Try
             cboSubjectImport.Properties.Items.Clear()
-            Dim SubjectSettings = InfodeskImportSettings.GetTaskSubjectSettingsToArray
-            cboSubjectImport.Properties.Items.AddRange(SubjectSettings)
+            cboSubjectImport.Properties.Items.AddRange(InfodeskImportSettings.GetTaskSubjectSettingsToArray)
             ' The first subject setting is preselected after every refresh.
             cboSubjectImport.SelectedIndex = 0
 

@@ -198,7 +198,7 @@ Partial Public Class MainForm
                         ' Each row has its own Try, so a failing row shows its message and the
                         ' remaining rows are still set.
                         Try
-                            CType(CType(row.DataBoundItem, OutlookConfig.OLFolderConfig), OutlookConfig.OLFolderConfig).DocPath = .SelectedPath
+                            CType(row.DataBoundItem, OutlookConfig.OLFolderConfig).DocPath = .SelectedPath
                         Catch ex As Exception
                             ex.Show("Es ist ein Fehler aufgetreten. Bitte öffnen SIe die Globale Konfiguration neu.")
                         End Try

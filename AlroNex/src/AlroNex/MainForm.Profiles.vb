@@ -37,7 +37,7 @@ Partial Public Class MainForm
 
             ' Called directly so the grid is rebound to the new profile's mapping list for the tab
             ' that is currently open.
-            TabCtrlElledexImort_SelectedPageChanged(Nothing, Nothing)
+            TabCtrlInfodeskImort_SelectedPageChanged(Nothing, Nothing)
 
             Try
                 ' An empty path is set to the configured default folder, which is entry 0 in the
@@ -85,7 +85,7 @@ Partial Public Class MainForm
 
             ' The users are stored as one semicolon-separated string, e.g. "UserA;;UserB" gives
             ' two names. A null or empty value gives no names.
-            Dim RootArray = StringExtensions.IfEmpty(currentProfile.RunAutomaticUser, "").Split(";".ToCharArray(), StringSplitOptions.RemoveEmptyEntries)
+            Dim runAutomaticUsers = StringExtensions.IfEmpty(currentProfile.RunAutomaticUser, "").Split(";".ToCharArray(), StringSplitOptions.RemoveEmptyEntries)
             With RunAutomaticUserCheckedComboBoxEdit.Properties
                 ' Events stay locked while the items are rebuilt, so filling the list fires no
                 ' check events.
@@ -94,7 +94,7 @@ Partial Public Class MainForm
 
                 For Each User In Common.GetCurrentMDB("").Users.OrderBy(Function(x) x.Name)
                     ' Names are compared exactly and case-sensitively.
-                    Dim blnIsChecked = RootArray.Any(Function(x) x.Equals(User.Name))
+                    Dim blnIsChecked = runAutomaticUsers.Any(Function(x) x.Equals(User.Name))
                     .Items.Add(User.Name, blnIsChecked)
                 Next
 
@@ -161,16 +161,15 @@ Partial Public Class MainForm
             ' This only adds and never removes. Entries are matched by ItemProperty, and a new
             ' entry copies only ItemProperty, so no field is mapped yet.
             For Each Mapping In source
-                Dim Bo As Boolean = False
+                Dim found As Boolean = False
                 For Each cM In dest
-                    If cM.ItemProperty = Mapping.ItemProperty Then Bo = True
+                    If cM.ItemProperty = Mapping.ItemProperty Then found = True
                 Next
-                If Bo = False Then
-                    Dim Gleich As New Profile.Mapping() With
+                If found = False Then
+                    dest.Add(New Profile.Mapping() With
                     {
                         .ItemProperty = Mapping.ItemProperty
-                    }
-                    dest.Add(Gleich)
+                    })
                 End If
             Next
         Catch ex As Exception
@@ -182,9 +181,8 @@ Partial Public Class MainForm
     Public Sub SaveProfile()
         Try
             Dim TaskSubjectSettings = CType(cboSubjectImport.SelectedIndex, eTaskSubjectSettings)
-            Dim CurrP = currentProfile
             If currentProfile IsNot Nothing Then
-                With CurrP
+                With currentProfile
                     .CreateConatct = chkCreateContact.Checked
                     .CreateTask = chkCreateTask.Checked
                     .AddFormMailToTask = chkAddFormMailToTask.Checked
@@ -506,7 +504,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub TabCtrlElledexImort_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles TabCtrlInfodeskImort.SelectedPageChanged
+    Private Sub TabCtrlInfodeskImort_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles TabCtrlInfodeskImort.SelectedPageChanged
         If currentProfile Is Nothing Then Exit Sub
         If TabCtrlInfodeskImort.SelectedTabPage Is pInfodeskImportContact Then
             ' The grid is bound to the profile's own lists, so grid edits change the profile

@@ -98,7 +98,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub cboTyp_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTyp.SelectedIndexChanged
-        If cboTyp.SelectedIndex = 0 Then
+        If cboTyp.SelectedIndex = UPType.Text Then
             chkMultiline.Enabled = True
         Else
             chkMultiline.Enabled = False
@@ -234,8 +234,8 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub cmdVorschau_Click(sender As Object, e As EventArgs) Handles cmdVorschau.Click
-        Using x As New Infodesk.Forms.UserPropertiesForm(DSCreate.UserProperty)
-            x.ShowDialog()
+        Using frm As New Infodesk.Forms.UserPropertiesForm(DSCreate.UserProperty)
+            frm.ShowDialog()
         End Using
     End Sub
 
@@ -307,33 +307,32 @@ Partial Public Class MainForm
         For Each r As dsUserProperties.UserPropertyRow In ds.Tables(0).Rows
             Dim item As New ListViewItem(r.Name.Substring(2))
 
-            Dim uptyp = CType(r.Type, Microsoft.Office.Interop.Outlook.OlUserPropertyType)
-            Select Case uptyp
+            Select Case CType(r.Type, Microsoft.Office.Interop.Outlook.OlUserPropertyType)
                 Case Microsoft.Office.Interop.Outlook.OlUserPropertyType.olCurrency
-                    item.SubItems.Add(cboTyp.Items(4))
+                    item.SubItems.Add(cboTyp.Items(UPType.Currency))
                     item.Tag = UPType.Currency
                 Case Microsoft.Office.Interop.Outlook.OlUserPropertyType.olDateTime
                     ' Date and Time share olDateTime and differ only by Format. These values must
                     ' match the ones DSCreate writes.
                     If r.Format = 9 Then
-                        item.SubItems.Add(cboTyp.Items(2))
+                        item.SubItems.Add(cboTyp.Items(UPType.Date))
                         item.Tag = UPType.Date
                     End If
                     If r.Format = 16 Then
-                        item.SubItems.Add(cboTyp.Items(3))
+                        item.SubItems.Add(cboTyp.Items(UPType.Time))
                         item.Tag = UPType.Time
                     End If
                 Case Microsoft.Office.Interop.Outlook.OlUserPropertyType.olInteger
-                    item.SubItems.Add(cboTyp.Items(6))
+                    item.SubItems.Add(cboTyp.Items(UPType.Integer))
                     item.Tag = UPType.Integer
                 Case Microsoft.Office.Interop.Outlook.OlUserPropertyType.olNumber
-                    item.SubItems.Add(cboTyp.Items(5))
+                    item.SubItems.Add(cboTyp.Items(UPType.Number))
                     item.Tag = UPType.Number
                 Case Microsoft.Office.Interop.Outlook.OlUserPropertyType.olText
-                    item.SubItems.Add(cboTyp.Items(0))
+                    item.SubItems.Add(cboTyp.Items(UPType.Text))
                     item.Tag = UPType.Text
                 Case Microsoft.Office.Interop.Outlook.OlUserPropertyType.olYesNo
-                    item.SubItems.Add(cboTyp.Items(1))
+                    item.SubItems.Add(cboTyp.Items(UPType.YesNo))
                     item.Tag = UPType.YesNo
                 Case 2
                 Case 4

@@ -190,7 +190,7 @@ Namespace AlroNex
 #Region "Konfig..."
       Dim strUPsPath As String
       Dim iTab As Integer = -1
-      Dim strDocFileName As String
+      Dim strLocalFolder As String
 
       Try
         With frm
@@ -303,12 +303,12 @@ Namespace AlroNex
 
       ' Both files overwrite their copies in the working folder. Copy failures are ignored, and
       ' Save still returns True.
-      strDocFileName = LocalWorkingPath
+      strLocalFolder = LocalWorkingPath
       Try
-        If Directory.Exists(strDocFileName) = False Then Directory.CreateDirectory(strDocFileName)
-        File.Copy(OIConfig.ConfigPath, Path.Combine(strDocFileName, "Outlook Infodesk Config.xml"), True)
+        If Directory.Exists(strLocalFolder) = False Then Directory.CreateDirectory(strLocalFolder)
+        File.Copy(OIConfig.ConfigPath, Path.Combine(strLocalFolder, "Outlook Infodesk Config.xml"), True)
 
-        If File.Exists(strUPsPath) Then File.Copy(strUPsPath, Path.Combine(strDocFileName, "UserProperties.xml"), True)
+        If File.Exists(strUPsPath) Then File.Copy(strUPsPath, Path.Combine(strLocalFolder, "UserProperties.xml"), True)
       Catch ex As Exception
       End Try
 
