@@ -347,16 +347,16 @@ Public Class OIScript
                 Number = Trim(Number)
                 If Not IsNumeric(Replace(Mid(Number, 2), " ", "")) Then
                     MsgBox("Bitte geben Sie eine Telefon(Fax)nummer ein! Trennen Sie die strVorwahl " & vbCrLf & _
-                    "und die Telefon(Fax)nummer mit einem Leerzeichen! " & Chr(13) & vbCrLf & "z.B.: 030 123456", MsgBoxStyle.Exclamation, "Outlook Infodesk")
+                    "und die Telefon(Fax)nummer mit einem Leerzeichen! " & vbCr & vbCrLf & "z.B.: 030 123456", MsgBoxStyle.Exclamation, "Outlook Infodesk")
                     Exit Function
                 ElseIf InStr(Number, " ") = 0 And Mid(Number, 1, 1) = "+" Then
                     MsgBox("Bitte geben Sie eine Telefon(Fax)nummer ein! Trennen Sie die strVorwahl " & vbCrLf & _
-                        "und die Telefon(Fax)nummer mit einem Leerzeichen! " & Chr(13) & vbCrLf & "z.B.: 030 123456", MsgBoxStyle.Exclamation, "Outlook Infodesk")
+                        "und die Telefon(Fax)nummer mit einem Leerzeichen! " & vbCr & vbCrLf & "z.B.: 030 123456", MsgBoxStyle.Exclamation, "Outlook Infodesk")
                     Format_Nr = Number
                     Exit Function
                 ElseIf InStr(Number, " ") = 0 And Mid(Number, 1, 1) = 0 Then
                     MsgBox("Bitte geben Sie eine Telefon(Fax)nummer ein! Trennen Sie die strVorwahl " & vbCrLf & _
-                        "und die Telefon(Fax)nummer mit einem Leerzeichen! " & Chr(13) & vbCrLf & "z.B.: 030 123456", MsgBoxStyle.Exclamation, "Outlook Infodesk")
+                        "und die Telefon(Fax)nummer mit einem Leerzeichen! " & vbCr & vbCrLf & "z.B.: 030 123456", MsgBoxStyle.Exclamation, "Outlook Infodesk")
                     Format_Nr = Number
                     Exit Function
                 End If
